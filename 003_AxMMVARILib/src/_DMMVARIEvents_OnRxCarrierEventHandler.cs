@@ -1,0 +1,11 @@
+using System;
+
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //Delegate declaration.
+    //------------------------------------------------------------
+
+    public delegate void _DMMVARIEvents_OnRxCarrierEventHandler(object sender, _DMMVARIEvents_OnRxCarrierEvent e);
+
+}

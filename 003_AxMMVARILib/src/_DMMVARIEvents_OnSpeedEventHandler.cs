@@ -1,0 +1,11 @@
+using System;
+
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //Delegate declaration.
+    //------------------------------------------------------------
+
+    public delegate void _DMMVARIEvents_OnSpeedEventHandler(object sender, _DMMVARIEvents_OnSpeedEvent e);
+
+}

@@ -1,0 +1,11 @@
+using System;
+
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //Delegate declaration.
+    //------------------------------------------------------------
+
+    public delegate void _DXMMVLvlEvents_OnLMouseDownEventHandler(object sender, _DXMMVLvlEvents_OnLMouseDownEvent e);
+
+}

@@ -1,0 +1,11 @@
+using System;
+
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //Delegate declaration.
+    //------------------------------------------------------------
+
+    public delegate void _DXMMVViewEvents_OnLMouseMoveEventHandler(object sender, _DXMMVViewEvents_OnLMouseMoveEvent e);
+
+}

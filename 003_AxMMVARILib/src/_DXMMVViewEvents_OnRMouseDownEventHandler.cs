@@ -1,0 +1,11 @@
+using System;
+
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //Delegate declaration.
+    //------------------------------------------------------------
+
+    public delegate void _DXMMVViewEvents_OnRMouseDownEventHandler(object sender, _DXMMVViewEvents_OnRMouseDownEvent e);
+
+}

@@ -1,0 +1,26 @@
+namespace AxMMVARILib
+{
+    //------------------------------------------------------------
+    //The class which carries the event arguments.
+    //------------------------------------------------------------
+
+    public class _DXMMVViewEvents_OnWindowsRMouseDownEvent
+    {
+
+        /// <summary>
+        /// Both coordinates arrive as 16-bit values and are stored as sent, without conversion.
+        /// </summary>
+        public short wX;
+
+        public short wY;
+
+        public _DXMMVViewEvents_OnWindowsRMouseDownEvent(short wX, short wY)
+        {
+
+            this.wX = wX;
+
+            this.wY = wY;
+        }
+
+    }
+}

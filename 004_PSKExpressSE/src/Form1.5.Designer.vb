@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutMain As TableLayoutPanel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents pnlButtonBar1 As Panel
+    Friend WithEvents TableMacroButtons As TableLayoutPanel
+    Friend WithEvents btnMacro0 As Button
+    Friend WithEvents btnMacro1 As Button
+    Friend WithEvents btnMacro2 As Button
+    Friend WithEvents btnMacro3 As Button
+    Friend WithEvents btnMacro4 As Button
+    Friend WithEvents btnMacro5 As Button
+    Friend WithEvents btnMacro6 As Button
+    Friend WithEvents btnMacro7 As Button
+    Friend WithEvents btnMacro8 As Button
+    Friend WithEvents btnMacro9 As Button
+    Friend WithEvents lblAutoCqTime As Label
+    Friend WithEvents txBuffer As RichTextBox
+    Friend WithEvents rxBuffer As RichTextBox
+    Friend WithEvents tsBtnMKR As ToolStripButton
+    Friend WithEvents tsbtnFFT As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsbtnDB As ToolStripButton
+    Friend WithEvents tsbtnSQ As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tsbtnNET As ToolStripButton
+    Friend WithEvents tsbtnAFC As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsbtn3K As ToolStripButton
+    Friend WithEvents tsbtn2K As ToolStripButton
+    Friend WithEvents tsbtn1K As ToolStripButton
+    Friend WithEvents tsbtn05k As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents btnFilterWide As ToolStripButton
+    Friend WithEvents btnFilterMedium As ToolStripButton
+    Friend WithEvents btnFilterNarrow As ToolStripButton
+    Friend WithEvents btnFilterThin As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents cboMode As ToolStripComboBox
+    Friend WithEvents cboSpeed As ToolStripComboBox
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents progressBar1 As ToolStripProgressBar
+    Friend WithEvents ts10qsologger As ToolStripButton
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents mnuConfiguration As ToolStripMenuItem
+    Friend WithEvents mnuNewDataBase As ToolStripMenuItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuOpenDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBackupDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuNewLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpenLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDatabases As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDatabasesCountry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDataBasesCounty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDatabasesState As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDataBasesPrefix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuImport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportADIF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportYGPSK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportCSV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportTable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClearCurrentLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpdateDataFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisplay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNotches As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRadioControl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAwards As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConfigProgram As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConfigAutoCQ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConfigEQSL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConfigContestSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionTX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionAbort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuOptionUpdateSolar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionResync As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuOptionCBORTTYShift As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboShift As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents mnuOptionSendDXSpot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionShowradioFreq As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionFDMode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionSerialNumber As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptionSaveWaterfallPlatele As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuRXDisplayProps As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTXDisplayProps As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDisplayClearRX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisplayClearTX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisplayClearAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCTXPopWF As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuChannel1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChannel8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddNotchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents AutoCqTimer As System.Windows.Forms.Timer
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCTXTXBufferPopup As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuTXBufferCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTXBufferCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTXbufferPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTXBufferDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DisplayPropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertTextFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCall As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents lblRSTS As System.Windows.Forms.Label
+    Friend WithEvents lblRSTR As System.Windows.Forms.Label
+    Friend WithEvents lblGrid As System.Windows.Forms.Label
+    Friend WithEvents lblBand As System.Windows.Forms.Label
+    Friend WithEvents lblCountry As System.Windows.Forms.Label
+    Friend WithEvents lblState As System.Windows.Forms.Label
+    Friend WithEvents lblCounty As System.Windows.Forms.Label
+    Friend WithEvents lblTenTen As System.Windows.Forms.Label
+    Friend WithEvents lblVP As System.Windows.Forms.Label
+    Friend WithEvents lblEPC As System.Windows.Forms.Label
+    Friend WithEvents lbl070 As System.Windows.Forms.Label
+    Friend WithEvents lbl30MDG As System.Windows.Forms.Label
+    Friend WithEvents lblDMC As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnLog As System.Windows.Forms.Button
+End Class

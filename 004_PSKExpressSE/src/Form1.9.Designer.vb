@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SendToCheckToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents tsCenterInPassband As ToolStripButton
+    Friend WithEvents mnuCenterInPassband As ToolStripMenuItem
+    Friend WithEvents ClearDisplayToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AdvancedToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lblContestMode As Label
+    Friend WithEvents lblContestFreq As Label
+    Friend WithEvents lblContestName As ToolStripLabel
+    Friend WithEvents tsEnableFENVIDEX As ToolStripMenuItem
+    Friend WithEvents PersonalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SoundAndPTTToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LookupToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents DXClusterToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents MiscAndOtherToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MacrosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro1ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro2ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro3ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro4ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro5ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro6ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro7ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macor8ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro9ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Macro10ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents pnlWaterfall As Panel
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents TableLayoutStatus As TableLayoutPanel
+    Friend WithEvents lblMMVersion As Label
+    Friend WithEvents lblFrequencyStatus As Label
+    Friend WithEvents lblSNStatus As Label
+    Friend WithEvents lblDate As Label
+    Friend WithEvents lblFilterStatus As Label
+    Friend WithEvents lblShift As Label
+    Friend WithEvents tsCopyright As Label
+    Friend WithEvents tsVersion As Label
+    Friend WithEvents lblRigName As Label
+    Friend WithEvents TableLayoutSolar As TableLayoutPanel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents label6 As Label
+    Friend WithEvents lblFlux As Label
+    Friend WithEvents lblAIndex As Label
+    Friend WithEvents lblKIndex As Label
+    Friend WithEvents lblSolar As Label
+    Friend WithEvents mnuP070Awards As ToolStripMenuItem
+    Friend WithEvents TableLayoutLog As TableLayoutPanel
+    Friend WithEvents TableLayoutLoggingTop As TableLayoutPanel
+    Friend WithEvents edGrid As TextBox
+    Friend WithEvents cboCounty As ComboBox
+End Class
