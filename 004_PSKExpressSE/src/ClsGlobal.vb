@@ -39,7 +39,7 @@ Class ClsGlobal
     Public Shared ProgramFiles As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
     Public Shared MyDocumentsFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
     Public Shared TempFolder As String = My.Computer.FileSystem.SpecialDirectories.Temp
-    Public Shared UserDataFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "\PSKExpress\"
+    Public Shared UserDataFolder As String = If(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) = "", MyDocumentsFolder, Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments)) & "\PSKExpress\"
     Public Shared ConfigFileName As String = UserDataFolder & "pskexpress.json"
     Public Shared MyXMLConfigFileName As String = UserDataFolder & "pske.xml"
     Public Shared DataErrorLogFileName As String = UserDataFolder & "DataUpdateErrorLog.log"
@@ -126,7 +126,7 @@ Class ClsGlobal
 
     Public Shared Function GetPlatformString() As String
         Dim ret As String = ""
-        Select Case CInt(osVer)
+        Select Case Val(osVer)
             Case 511 : ret = "Windows NT 3.1"
             Case 528 : ret = "Windows NT 3.1, Service Pack 3"
             Case 807 : ret = "Windows NT 3.5"
@@ -169,7 +169,7 @@ Class ClsGlobal
             Case 22631 : ret = "Windows 11, Version 23H2"
         End Select
 
-        Return ret & " - Build " & CInt(osVer).ToString
+        Return ret & " - Build " & Val(osVer).ToString
 
     End Function 'GetPlatformString
     Structure MyPlatColor
@@ -445,7 +445,7 @@ Class ClsGlobal
     End Function
 
     Public Shared PKDB As String = ClsGlobal.UserDataFolder & "pskexpress.s3db"
-    Public Shared PKDBTMP As String = ClsGlobal.UserDataFolder & "pskexpress.s3db"
+    Public Shared PKDBTMP As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "pskexpress.sql")
     Public Shared MacroExportFile As String = ClsGlobal.UserDataFolder & "MacroExport.txt"
 
     Public Shared Sub FormatEPCFile(ByVal infile As String, ByVal outfile As String)
@@ -1531,6 +1531,33 @@ Class ClsGlobal
 
     ' This now holds the mode list from qso logging
     Public Shared RadioModeList As New Dictionary(Of String, String)
+
+    ''' <summary>
+    ''' What the program needs before its main window loads: the data folder, the settings from
+    ''' pskexpress.json (a new file takes the old pske.xml if there is one), the log data access,
+    ''' the sound devices and the PSK Reporter station details.
+    ''' </summary>
+    Public Shared Sub LoadSettings()
+        Directory.CreateDirectory(UserDataFolder)
+        ' The shipped data files (cluster macros, award lists) start the user's own copies.
+        For Each f As String In Directory.GetFiles(Path.GetDirectoryName(PKDBTMP), "*.*")
+            If Not File.Exists(UserDataFolder & Path.GetFileName(f)) AndAlso f <> PKDBTMP Then File.Copy(f, UserDataFolder & Path.GetFileName(f))
+        Next
+        ConfigExists = File.Exists(ConfigFileName)
+        Try
+            mySettings = nucs.JsonSettings.JsonSettings.Load(Of Config)(ConfigFileName)
+        Catch ex As Exception
+            ' A damaged settings file is put aside and the program starts with the defaults.
+            File.Copy(ConfigFileName, ConfigFileName & ".bad", True)
+            mySettings = New Config
+        End Try
+        If Not ConfigExists Then mySettings.ImportOldXML()
+        myData = New DataAccess
+        Sound = New soundAPI
+        MyMixer = Sound
+        LocalReportInfo = New LocalInfo
+        PopulateReporterLocalInfo()
+    End Sub
 
 
 End Class

@@ -70,7 +70,7 @@ Partial Class Config
                     MacroDef(0, 13) = ent.InnerText
                 Case "MacroID14"
                     MacroDef(0, 14) = ent.InnerText
-                Case "MacroID51"
+                Case "MacroID15"
                     MacroDef(0, 15) = ent.InnerText
                 Case "MacroID16"
                     MacroDef(0, 16) = ent.InnerText
@@ -126,6 +126,8 @@ Partial Class Config
                     MacroDef(0, 41) = ent.InnerText
                 Case "MacroID42"
                     MacroDef(0, 42) = ent.InnerText
+                Case "MacroID43"
+                    MacroDef(0, 43) = ent.InnerText
                 Case "MacroID44"
                     MacroDef(0, 44) = ent.InnerText
                 Case "MacroID45"
@@ -134,12 +136,14 @@ Partial Class Config
                     MacroDef(0, 46) = ent.InnerText
                 Case "MacroID47"
                     MacroDef(0, 47) = ent.InnerText
-                Case "MacroID84"
+                Case "MacroID48"
                     MacroDef(0, 48) = ent.InnerText
                 Case "MacroID49"
                     MacroDef(0, 49) = ent.InnerText
                 Case "MacroID50"
                     MacroDef(0, 50) = ent.InnerText
+                Case "MacroID51"
+                    MacroDef(0, 51) = ent.InnerText
                 Case "MacroID52"
                     MacroDef(0, 52) = ent.InnerText
                 Case "MacroID53"
@@ -176,7 +180,7 @@ Partial Class Config
                     MacroDef(0, 68) = ent.InnerText
                 Case "MacroID69"
                     MacroDef(0, 69) = ent.InnerText
-                Case "MacroID07"
+                Case "MacroID70"
                     MacroDef(0, 70) = ent.InnerText
                 Case "MacroID71"
                     MacroDef(0, 71) = ent.InnerText
@@ -186,6 +190,8 @@ Partial Class Config
                     MacroDef(0, 73) = ent.InnerText
                 Case "MacroID74"
                     MacroDef(0, 74) = ent.InnerText
+                Case "MacroID75"
+                    MacroDef(0, 75) = ent.InnerText
                 Case "MacroID76"
                     MacroDef(0, 76) = ent.InnerText
                 Case "MacroID77"
@@ -202,6 +208,8 @@ Partial Class Config
                     MacroDef(0, 82) = ent.InnerText
                 Case "MacroID83"
                     MacroDef(0, 83) = ent.InnerText
+                Case "MacroID84"
+                    MacroDef(0, 84) = ent.InnerText
                 Case "MacroID85"
                     MacroDef(0, 85) = ent.InnerText
                 Case "MacroID86"
@@ -277,7 +285,7 @@ Partial Class Config
                     MacroDef(1, 17) = ent.InnerText
                 Case "MacroText18"
                     MacroDef(1, 18) = ent.InnerText
-                Case "MacroText91"
+                Case "MacroText19"
                     MacroDef(1, 19) = ent.InnerText
                 Case "MacroText20"
                     MacroDef(1, 20) = ent.InnerText
@@ -369,6 +377,8 @@ Partial Class Config
                     MacroDef(1, 63) = ent.InnerText
                 Case "MacroText64"
                     MacroDef(1, 64) = ent.InnerText
+                Case "MacroText65"
+                    MacroDef(1, 65) = ent.InnerText
                 Case "MacroText66"
                     MacroDef(1, 66) = ent.InnerText
                 Case "MacroText67"
@@ -419,6 +429,8 @@ Partial Class Config
                     MacroDef(1, 89) = ent.InnerText
                 Case "MacroText90"
                     MacroDef(1, 90) = ent.InnerText
+                Case "MacroText91"
+                    MacroDef(1, 91) = ent.InnerText
                 Case "MacroText92"
                     MacroDef(1, 92) = ent.InnerText
                 Case "MacroText93"

@@ -120,7 +120,7 @@ Partial Class Config
     Public WaterfallScope() As Color
 
     ''' <summary>
-    ''' ParseAdvanced writes indexes 0 to 4 here, so this needs at least 5 entries.
+    ''' ParseAdvanced writes indexes 0 to 5 here, so this needs at least 6 entries.
     ''' </summary>
     Public ScopeLevels() As Integer
 
@@ -219,6 +219,7 @@ Partial Class Config
                 Case "WaterfalldbLevel4"
                     ScopeLevels(4) = Integer.Parse(item.InnerText)
                 Case "WaterfalldbLevel5"
+                    ScopeLevels(5) = Integer.Parse(item.InnerText)
             End Select
         Next
 

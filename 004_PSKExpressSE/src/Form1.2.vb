@@ -35,10 +35,10 @@ Partial Public Class Form1
 #Region "Form Load"
 
     Private Sub AfterLoad()
-        ' The template database is copied only when PKDB is missing, before anything reads it.
+        ' The template script builds PKDB only when it is missing, before anything reads it.
         ' Later queries on the bands table depend on that file.
         If Not ClsGlobal.FileExists(ClsGlobal.PKDB) Then
-            IO.File.Copy(ClsGlobal.PKDBTMP, ClsGlobal.PKDB)
+            ClsGlobal.myData.ExecuteNonQuery(IO.File.ReadAllText(ClsGlobal.PKDBTMP), ClsGlobal.PKDB)
         End If
         ClsGlobal.ReadData()
         SetFonts()
@@ -180,7 +180,7 @@ Partial Public Class Form1
         NetworkStatus.ForeColor = Color.Red
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' rc is created on txBuffer before AfterLoad sets the buffer height from settings.
         rc = New ResizeableControl(txBuffer)

@@ -15,7 +15,6 @@ Partial Public Class Form1
     ''' </summary>
     Dim distCVT() As Double
     Dim distCVS() As String
-    Public Property FENVIDEXEnable As Boolean
 
     Friend WithEvents lblGeo As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label

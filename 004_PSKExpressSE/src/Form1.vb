@@ -595,7 +595,7 @@ Partial Public Class Form1
         End Set
     End Property
 
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         Console.WriteLine("Form Closing")
         ClsGlobal.mySettings.TXBufferHeight = txBuffer.Height
@@ -632,6 +632,7 @@ Partial Public Class Form1
         Next
 
         ClsGlobal.SaveFormProperties(ClsGlobal.mySettings.MainFormProps, Me)
+        ClsGlobal.mySettings.Save()
         ' The tray icon is hidden so it does not linger in the notification area after exit.
         NotifyIcon1.Visible = False
     End Sub

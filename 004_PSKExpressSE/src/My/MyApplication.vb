@@ -6,7 +6,7 @@ Namespace My
         Private Sub ShowDebugOutput(ex As Exception)
             Dim debugForm As New frmDebug
 
-            debugForm.rtfError.AppendText(ex.ToString)
+            debugForm.PostDebug(ex.ToString)
             ' Modal, so the failing thread waits here until the user closes the window.
             debugForm.ShowDialog()
 
@@ -17,6 +17,7 @@ Namespace My
             ' handler returns.
             AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf AppDomain_UnhandledException
             AddHandler System.Windows.Forms.Application.ThreadException, AddressOf App_ThreadException
+            ClsGlobal.LoadSettings()
         End Sub
 
         Private Delegate Sub SafeApplicationThreadException(ByVal sender As Object,
