@@ -182,6 +182,18 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+        ' The objects the form works through, before anything below reads them.
+        myrig = New RigCat.RigCat
+        FENVIDEXLog = New LogBridge.LogClient("PSKExpressSE")
+        PSKReproter = New clsPSKReporter(ClsGlobal.LocalReportInfo)
+        OLookup = New LookupClass
+        MacroButtons = {btnMacro0, btnMacro1, btnMacro2, btnMacro3, btnMacro4, btnMacro5, btnMacro6, btnMacro7, btnMacro8, btnMacro9,
+                        btnMacro10, btnMacro11, btnMacro12, btnMacro13, btnMacro14, btnMacro15, btnMacro16, btnMacro17, btnMacro18, btnMacro19}
+        frmChannelEnable = New Boolean(7) {}
+        frmChannels = New FrmSubChannel(7) {}
+        sublowerrFreq = New Int16(23) {}
+        distCVT = {1.0, 0.621371}
+        distCVS = {" KM ", " Miles "}
         ' rc is created on txBuffer before AfterLoad sets the buffer height from settings.
         rc = New ResizeableControl(txBuffer)
         Net.ServicePointManager.Expect100Continue = True

@@ -129,7 +129,7 @@ Partial Public Class Form1
         lblGeo.Left = 650 - lblGeo.Width
 
         If FENVIDEXEnable Then
-            FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Grid, edGrid.Text)
+            FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Grid, edGrid.Text)
         End If
     End Sub
 

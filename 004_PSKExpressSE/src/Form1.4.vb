@@ -389,9 +389,10 @@ Partial Public Class Form1
 
     Private Sub FloatingLogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FloatingLogToolStripMenuItem.Click
         Dim s As FloatLog
-        ' A new floating log window opens on each click. It takes the main window's band after it
-        ' is shown.
-        s = New FloatLog
+        ' The floating log is the form's default instance, the one the Send-to items and the
+        ' serial number option fill; a closed one is made anew. It takes the main window's band
+        ' after it is shown.
+        s = FloatLog
         s.Show()
         s.cboBand.SelectedIndex = cboBand.SelectedIndex
     End Sub

@@ -19,7 +19,7 @@ Partial Public Class Form1
         If IsNumeric(strVal) Then
             Dim cqZone As Integer = Integer.Parse(strVal)
             ' The zone is zero-padded to two digits, so 5 is sent as "05".
-            FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.ExchangeField, cqZone.ToString("D2"))
+            FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.ExchangeField, cqZone.ToString("D2"))
             ' The local field is only updated while the logger allows local logging.
             If FENVIDEXLog.SuspendLocalLogging = False Then
                 edDMC.Text = cqZone.ToString("D2")
@@ -71,36 +71,36 @@ Partial Public Class Form1
         If FENVIDEXEnable Then
             ' NAQP Sprint takes the serial in the serial-sent field. Other contests take it in the
             ' exchange-sent field.
-            If FENVIDEXLog.CurrentProgram = FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuContestName.NAQPSPRINT Then
-                FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.SerialNumberSent, strval)
+            If FENVIDEXLog.CurrentProgram = LogBridge.LogClient.EnuContestName.NAQPSPRINT Then
+                FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.SerialNumberSent, strval)
 
             Else
-                FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.ExchangeSent, strval)
+                FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.ExchangeSent, strval)
             End If
         End If
     End Sub
 
     Private Sub IndividualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndividualToolStripMenuItem.Click
-        FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Section, "I")
+        FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Section, "I")
     End Sub
 
     Private Sub ClubToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClubToolStripMenuItem.Click
-        FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Section, "C")
+        FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Section, "C")
     End Sub
 
     Private Sub SchoolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SchoolToolStripMenuItem.Click
-        FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Section, "S")
+        FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Section, "S")
     End Sub
 
     Private Sub SendToAgeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToAgeToolStripMenuItem.Click
         If FENVIDEXEnable Then
-            FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Age, mnuSelectedText.Text)
+            FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Age, mnuSelectedText.Text)
         End If
     End Sub
 
     Private Sub SendToCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToCheckToolStripMenuItem.Click
         If FENVIDEXEnable Then
-            FENVIDEXLog.UpdateLogField(FENVIDEX.FENVIDEX.ClsFENVIDEX.EnuFields.Check, mnuSelectedText.Text)
+            FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Check, mnuSelectedText.Text)
         End If
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class Form1
     Public WithEvents WinKey As System.IO.Ports.SerialPort
     Public WithEvents PSKReproter As clsPSKReporter
     Private WithEvents OLookup As LookupClass
-    Public WithEvents FENVIDEXLog As FENVIDEX.FENVIDEX.ClsFENVIDEX
+    Public WithEvents FENVIDEXLog As LogBridge.LogClient
     Private WithEvents N3FJPDXSpots As frmN3FJPDX
     Private WithEvents Cluster As DXCluster
 
