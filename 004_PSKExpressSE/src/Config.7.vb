@@ -51,6 +51,15 @@ Partial Friend Class Config
     Public Reporter_ProgramVersion As String = ""
 #End Region
 
+#Region "Web addresses"
+    ''' <summary>
+    ''' The help page Help > Contents opens, and the file that holds the published version
+    ''' ("major.minor.build.revision") Help > Check for Update compares with this one.
+    ''' </summary>
+    Public HelpURL As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "help.html")
+    Public VersionURL As String = "https://country-data.example/pskexpress/pskexpress.version"
+#End Region
+
 #Region "Window positions"
     Public ClusterEditorProps As FormProps
     Public ContestSetupProps As FormProps
