@@ -178,7 +178,9 @@ Class ClsGlobal
         Public green As Int32
     End Structure
 
-    Public Shared ReadOnly Comports() As String = IO.Ports.SerialPort.GetPortNames()
+    ' Where the runtime lists no COM names (Mono), a serial device is a link named like COM7 in the
+    ' working folder.
+    Public Shared ReadOnly Comports() As String = IO.Ports.SerialPort.GetPortNames().Union(Directory.GetFiles(mydir, "COM*").Select(AddressOf Path.GetFileName)).ToArray
 
     Public Shared Sub CheckCountryUpdate()
         Dim lastcountryupdate As Integer = 0

@@ -346,7 +346,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MnuTXDisplayProps_Click(sender As Object, e As EventArgs) Handles mnuTXDisplayProps.Click
+    Private Sub MnuTXDisplayProps_Click(sender As Object, e As EventArgs) Handles mnuTXDisplayProps.Click, DisplayPropertiesToolStripMenuItem.Click
         ' The dialog starts with the buffer's current look. Font and colours are applied and
         ' stored in settings only on OK.
         DisplayProperties.TextBox1.Font = txBuffer.Font

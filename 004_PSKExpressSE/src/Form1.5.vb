@@ -147,7 +147,7 @@ Partial Public Class Form1
         CenterInPassband = Not CenterInPassband
     End Sub
 
-    Private Sub ClearDisplayToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearDisplayToolStripMenuItem.Click
+    Private Sub ClearDisplayToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearDisplayToolStripMenuItem.Click, mnuDisplayClearRX.Click
         rxBuffer.Clear()
     End Sub
 
@@ -218,7 +218,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Rig_onFrequency(ByVal freq As Double)
+    Private Sub Rig_onFrequency(ByVal freq As Double) Handles myrig.OnFreq
         Me.Invoke(Sub() UpdateFrequency(freq))
 
     End Sub
@@ -272,12 +272,12 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Rig_onMode(ByVal mode As String)
+    Private Sub Rig_onMode(ByVal mode As String) Handles myrig.OnMode
         Me.Invoke(Sub() UpdateMode(mode))
 
     End Sub
 
-    Private Sub Rig_RigName(ByVal naem As String)
+    Private Sub Rig_RigName(ByVal naem As String) Handles myrig.onRigType
         Me.Invoke(Sub() UpdateRadioName(naem))
     End Sub
 
