@@ -1,6 +1,8 @@
 Imports System.Diagnostics
 Imports System.IO
+Imports System.Text
 Imports System.Threading
+Imports System.Windows.Forms
 Imports Xunit
 
 Public Class SerialCommTests
@@ -30,6 +32,41 @@ Public Class SerialCommTests
                     Assert.Equal(CByte(AscW("C"c)), b(0))
                 End Using
             End Using
+        Finally
+            socat.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VbSerialCommWritesToTheDeviceAndShowsWhatItSends()
+        Dim progEnd As String = Nothing, devEnd As String = Nothing
+        Dim socat = StartPty(progEnd, devEnd)
+        Try
+            Dim window As New RichTextBox()
+            Dim tnc As New SerialComm.VbSerialComm With {.DisplayWindow = window, .PortName = progEnd, .BaudRate = "9600",
+                .DataBits = "8", .Parity = "None", .StopBits = "1", .CurrentTransmissionType = SerialComm.VbSerialComm.TransmissionType.Text}
+            tnc.OpenPort()
+            Try
+                Using dev As New FileStream(devEnd, FileMode.Open, FileAccess.ReadWrite)
+                    tnc.WriteData("restart" & vbCrLf)
+                    Dim b(8) As Byte, n = 0
+                    Do While n < b.Length
+                        Dim read = dev.ReadAsync(b, n, b.Length - n)
+                        Assert.True(read.Wait(5000))
+                        n += read.Result
+                    Loop
+                    Assert.Equal("restart" & vbCrLf, Encoding.ASCII.GetString(b))
+                    Dim spot = Encoding.ASCII.GetBytes("DX de K1ABC: 14025.0 JA1XYZ" & vbCrLf)
+                    dev.Write(spot, 0, spot.Length) : dev.Flush()
+                    For i = 1 To 50
+                        If window.Text.Contains("JA1XYZ") Then Exit For
+                        Thread.Sleep(100)
+                    Next
+                    Assert.Contains("DX de K1ABC: 14025.0 JA1XYZ", window.Text)
+                End Using
+            Finally
+                tnc.ClosePort()
+            End Try
         Finally
             socat.Kill()
         End Try
