@@ -837,7 +837,7 @@ namespace MMVARILib
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             // Without this, the finalizer would run the same cleanup a second time on collection.
             GC.SuppressFinalize(this);
         }

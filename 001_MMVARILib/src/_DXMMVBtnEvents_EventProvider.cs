@@ -222,7 +222,7 @@ namespace MMVARILib
         
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         }
     }
