@@ -74,6 +74,17 @@ namespace MMVARILib
 		public virtual extern string get_strErrorMsg(short nIndex);
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(37)][return: MarshalAs(UnmanagedType.BStr)]
 		public virtual extern string get_strSubChannels(short nIndex);
+		public virtual extern short bWaterAGC { get; set; }
+		public virtual extern short bShowSync { get; set; }
+		public virtual extern short bShowErrorMsg { get; set; }
+		public virtual extern short wWidthFreq { get; set; }
+		public virtual extern int dwFreqHz { get; set; }
+		public virtual extern double RadioFreq { get; set; }
+		public virtual extern short wCursorFreq { get; set; }
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern uint get_ColorFFT(short nIndex);
+		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+		public virtual extern void set_ColorFFT(short nIndex, [ComAliasName("stdole.OLE_COLOR")] uint p1);
 	}
 
 	/// <summary>
@@ -235,5 +246,41 @@ namespace MMVARILib
 		/// </summary>
 		[DispId(76), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		bool CalcCustomCharacteristic(ref double pAmp, ref double pPhase, short wWidth, short wMaxFreq);
+
+		/// <summary>
+		/// The control's plain properties that the program sets and reads, and the mode list. Their
+		/// DispIds lie below 59 and are not known here; nothing in this build dispatches by id.
+		/// Flags named b... are shorts here too.
+		/// </summary>
+		short wModGain { get; set; }
+		string strPTTPort { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+		short wCWSpeed { get; set; }
+		double dblSampleFreq { get; set; }
+		short bHPF { get; set; }
+		short wSoundRxFIFO { get; set; }
+		short wSoundTxFIFO { get; set; }
+		short bMetricSqMFSK { get; set; }
+		short bTreatCenterMFSK { get; set; }
+		short bCOMFSKINV { get; set; }
+		short wAFCLevel { get; set; }
+		short wAFCWidth { get; set; }
+		short bATC { get; set; }
+		double dblTxOffset { get; set; }
+		string strSoundID { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+		short bActive { get; set; }
+		double dblTxShift { get; set; }
+		short wFFTType { get; set; }
+		short bNET { get; set; }
+		short wModeMax { get; }
+		string strVersion { [return: MarshalAs(UnmanagedType.BStr)] get; }
+		/// <summary>
+		/// Identifies this modem to the view and level controls, whose Draw methods take it.
+		/// </summary>
+		int dwHandle { get; }
+		/// <summary>
+		/// Name of mode nIndex, 0 to wModeMax - 1, as strMode takes it.
+		/// </summary>
+		[return: MarshalAs(UnmanagedType.BStr)]
+		string get_strModeList(short nIndex);
 	}
 }

@@ -364,6 +364,32 @@ namespace MMVARILib {
 
         [DispId(37)]
         void set_strSubChannels([In] short nIndex, [In] [MarshalAs(UnmanagedType.BStr)] string p1);
+
+        /// <summary>
+        /// The plain properties that the program sets, and the spectrum colours, read and written
+        /// per nIndex like ColorWater. Their DispIds are not known here.
+        /// </summary>
+        short bWaterAGC { get; set; }
+
+        short bShowSync { get; set; }
+
+        short bShowErrorMsg { get; set; }
+
+        /// <summary>
+        /// Width of the shown band in Hz, from the left edge.
+        /// </summary>
+        short wWidthFreq { get; set; }
+
+        int dwFreqHz { get; set; }
+
+        double RadioFreq { get; set; }
+
+        short wCursorFreq { get; set; }
+
+        [return: ComAliasName("stdole.OLE_COLOR")]
+        uint get_ColorFFT([In] short nIndex);
+
+        void set_ColorFFT([In] short nIndex, [In] [ComAliasName("stdole.OLE_COLOR")] uint p1);
     }
     
     [ComImport]
@@ -384,5 +410,49 @@ namespace MMVARILib {
         /// </summary>
         [DispId(12)]
         void DrawCustom([In] short wSig, [In] short wSq, [In] short fOver);
+
+        /// <summary>
+        /// The meter's properties, under the DispIds its wrapper gives them. Colours are OLE_COLOR
+        /// values, as for the view.
+        /// </summary>
+        [DispId(1)]
+        bool Visible { get; set; }
+
+        [DispId(2)]
+        short MaxLevel { get; set; }
+
+        [DispId(3)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint OverColor { get; set; }
+
+        [DispId(4)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint UnlockColor { get; set; }
+
+        [DispId(5)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint OnColor { get; set; }
+
+        [DispId(6)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint OffColor { get; set; }
+
+        [DispId(7)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint LineColor { get; set; }
+
+        [DispId(8)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint BackColor { get; set; }
+
+        [DispId(9)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        uint TxColor { get; set; }
+
+        [DispId(-504)]
+        short BorderStyle { get; set; }
+
+        [DispId(-515)]
+        int hWnd { get; set; }
     }
 }

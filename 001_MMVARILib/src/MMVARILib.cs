@@ -326,6 +326,38 @@ namespace MMVARILib {
         [DispId(-552)]
         [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void AboutBox();
+        
+        /// <summary>
+        /// The plain properties of _DMMVARI, forwarded to the native control like every member
+        /// above.
+        /// </summary>
+        public virtual extern short wModGain { get; set; }
+        public virtual extern string strPTTPort { get; set; }
+        public virtual extern short wCWSpeed { get; set; }
+        public virtual extern double dblSampleFreq { get; set; }
+        public virtual extern short bHPF { get; set; }
+        public virtual extern short wSoundRxFIFO { get; set; }
+        public virtual extern short wSoundTxFIFO { get; set; }
+        public virtual extern short bMetricSqMFSK { get; set; }
+        public virtual extern short bTreatCenterMFSK { get; set; }
+        public virtual extern short bCOMFSKINV { get; set; }
+        public virtual extern short wAFCLevel { get; set; }
+        public virtual extern short wAFCWidth { get; set; }
+        public virtual extern short bATC { get; set; }
+        public virtual extern double dblTxOffset { get; set; }
+        public virtual extern string strSoundID { get; set; }
+        public virtual extern short bActive { get; set; }
+        public virtual extern double dblTxShift { get; set; }
+        public virtual extern short wFFTType { get; set; }
+        public virtual extern short bNET { get; set; }
+        public virtual extern short wModeMax { get; }
+        public virtual extern string strVersion { get; }
+        public virtual extern int dwHandle { get; }
+        
+        [SpecialName]
+        [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_strModeList(short nIndex);
     }
     
     /// <summary>

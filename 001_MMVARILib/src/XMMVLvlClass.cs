@@ -29,5 +29,17 @@ namespace MMVARILib {
         [DispId(12)]
         [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void DrawCustom(short wSig, short wSq, short fOver);
+        
+        public virtual extern bool Visible { get; set; }
+        public virtual extern short MaxLevel { get; set; }
+        public virtual extern uint OverColor { get; set; }
+        public virtual extern uint UnlockColor { get; set; }
+        public virtual extern uint OnColor { get; set; }
+        public virtual extern uint OffColor { get; set; }
+        public virtual extern uint LineColor { get; set; }
+        public virtual extern uint BackColor { get; set; }
+        public virtual extern uint TxColor { get; set; }
+        public virtual extern short BorderStyle { get; set; }
+        public virtual extern int hWnd { get; set; }
     }
 }

@@ -8,7 +8,7 @@ namespace AxMMVARILib
 	[System.ComponentModel.DesignTimeVisibleAttribute(true)]
 	[System.Windows.Forms.AxHost.ClsidAttribute("{438ef93a-939d-4b6b-93a7-df09049b8514}")]
 	[System.ComponentModel.DefaultEvent("OnLMouseDown")]
-	public class AxXMMVLvl : System.Windows.Forms.AxHost
+	public class AxXMMVLvl : AxHost
 	{
 		/// <summary>
 		/// This stays null until AttachInterfaces succeeds. Every member checks it first and
@@ -17,7 +17,7 @@ namespace AxMMVARILib
 		/// </summary>
 		private MMVARILib._DXMMVLvl ocx;
 		private AxXMMVLvlEventMulticaster eventMulticaster;
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private AxHost.ConnectionPointCookie cookie;
 		private _DXMMVLvlEvents_OnLMouseDownEventHandler onLMouseDownHandler;
 		private _DXMMVLvlEvents_OnLMouseUpEventHandler onLMouseUpHandler;
 		private _DXMMVLvlEvents_OnLMouseMoveEventHandler onLMouseMoveHandler;
@@ -140,7 +140,7 @@ namespace AxMMVARILib
 				// The control stores colours as a 32-bit OLE_COLOR, per the ComAliasName on this
 				// property. AxHost converts in both directions, and the same conversion is used
 				// for every colour property below.
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.OnColor);
+				return AxHost.GetColorFromOleColor(this.ocx.OnColor);
 			}
 			set
 			{
@@ -150,7 +150,7 @@ namespace AxMMVARILib
                 }
 				// The setter converts back to OLE_COLOR, so a Color read after being set may not
 				// keep its original name, only its RGB value.
-				this.ocx.OnColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.OnColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -163,7 +163,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OffColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.OffColor);
+				return AxHost.GetColorFromOleColor(this.ocx.OffColor);
 			}
 			set
 			{
@@ -171,7 +171,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OffColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.OffColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.OffColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -184,7 +184,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LineColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.LineColor);
+				return AxHost.GetColorFromOleColor(this.ocx.LineColor);
 			}
 			set
 			{
@@ -192,7 +192,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LineColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.LineColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.LineColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -205,7 +205,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.BackColor);
+				return AxHost.GetColorFromOleColor(this.ocx.BackColor);
 			}
 			set
 			{
@@ -213,7 +213,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.BackColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.BackColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -276,7 +276,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TxColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.TxColor);
+				return AxHost.GetColorFromOleColor(this.ocx.TxColor);
 			}
 			set
 			{
@@ -284,7 +284,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TxColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.TxColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.TxColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -322,7 +322,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OverColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.OverColor);
+				return AxHost.GetColorFromOleColor(this.ocx.OverColor);
 			}
 			set
 			{
@@ -330,7 +330,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OverColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.OverColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.OverColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 
@@ -343,7 +343,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UnlockColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.UnlockColor);
+				return AxHost.GetColorFromOleColor(this.ocx.UnlockColor);
 			}
 			set
 			{
@@ -351,7 +351,7 @@ namespace AxMMVARILib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UnlockColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
-				this.ocx.UnlockColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.UnlockColor = AxHost.GetOleColorFromColor(value);
 			}
 		}
 		/// <summary>
@@ -408,7 +408,7 @@ namespace AxMMVARILib
 				// point. It is the only path by which the six mouse events reach managed handlers.
 				// A failure here is swallowed, so the control still works but no mouse event ever
 				// fires, and cookie stays null.
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MMVARILib._DXMMVLvlEvents));
+				this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MMVARILib._DXMMVLvlEvents));
 			}
 			catch (System.Exception)
 			{
