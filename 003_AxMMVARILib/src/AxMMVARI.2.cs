@@ -299,11 +299,18 @@ namespace AxMMVARILib
             return OcxCall().FindNotchFreq(wFreq);
         }
 
+        /// <summary>
+        /// Queues one character to transmit; it goes out while SetTX has the modem transmitting.
+        /// </summary>
         public virtual short SendChar(short wChar)
         {
             return OcxCall().SendChar(wChar);
         }
 
+        /// <summary>
+        /// wCmd is a MMVARILib.MMVX_TXCMD: cmdtxTX transmits, cmdtxREQRX returns to receive once
+        /// the queue is sent, cmdtxRX returns at once.
+        /// </summary>
         public virtual void SetTX(short wCmd)
         {
             OcxCall().SetTX(wCmd);

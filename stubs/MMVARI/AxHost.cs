@@ -97,6 +97,7 @@ namespace AxMMVARILib
                 if (guid != null && new Guid(guid.Value) == clsid && typeof(IEventSource).IsAssignableFrom(type))
                 {
                     instance = Activator.CreateInstance(type);
+                    break;
                 }
             }
             if (instance == null)
