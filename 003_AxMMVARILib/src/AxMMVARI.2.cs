@@ -214,6 +214,12 @@ namespace AxMMVARILib
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public virtual IndexedProperty<double> dblSpeed
+        {
+            get { return new IndexedProperty<double>(i => OcxGet().get_dblSpeed(i), (i, v) => OcxSet().set_dblSpeed(i, v)); }
+        }
+
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual IndexedProperty<short> wRxCarrier
         {
             get { return new IndexedProperty<short>(i => OcxGet().get_wRxCarrier(i), (i, v) => OcxSet().set_wRxCarrier(i, v)); }
@@ -292,6 +298,11 @@ namespace AxMMVARILib
         public virtual void DeleteCustomFilter()
         {
             OcxCall().DeleteCustomFilter();
+        }
+
+        public virtual void AddNotchFreq(short wFreq)
+        {
+            OcxCall().AddNotchFreq(wFreq);
         }
 
         public virtual short FindNotchFreq(short wFreq)

@@ -185,7 +185,7 @@ Partial Public Class Form1
         ' The objects the form works through, before anything below reads them.
         myrig = New RigCat.RigCat
         FENVIDEXLog = New LogBridge.LogClient("PSKExpressSE")
-        PSKReproter = New clsPSKReporter(ClsGlobal.LocalReportInfo)
+        PSKReproter = New PSKReporterNET.clsPSKReporter(ClsGlobal.LocalReportInfo)
         OLookup = New LookupClass
         MacroButtons = {btnMacro0, btnMacro1, btnMacro2, btnMacro3, btnMacro4, btnMacro5, btnMacro6, btnMacro7, btnMacro8, btnMacro9,
                         btnMacro10, btnMacro11, btnMacro12, btnMacro13, btnMacro14, btnMacro15, btnMacro16, btnMacro17, btnMacro18, btnMacro19}

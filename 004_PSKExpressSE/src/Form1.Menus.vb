@@ -1,3 +1,4 @@
+Imports PSKReporterNET
 Imports System.Globalization
 Imports System.IO
 Imports System.Threading
@@ -172,7 +173,7 @@ Partial Public Class Form1
             mm.wRxCarrier(idx + 1) = wfClickFreq
             If cboMode.SelectedIndex >= 0 AndAlso cboMode.SelectedIndex < 7 Then mm.strMode(idx + 1) = CStr(cboMode.SelectedItem)
             mm.bRxEnabled(idx + 1) = True
-            frmChannels(idx) = New FrmSubChannel With {.Channel = idx, .MenuItem = item}
+            frmChannels(idx) = New FrmSubChannel With {.Channel = idx}
             frmChannels(idx).Show()
             frmChannelEnable(idx) = True
         ElseIf frmChannels(idx) IsNot Nothing Then

@@ -1,3 +1,5 @@
+Imports PSKExpressSE.WinKeySpace
+
 Namespace WinKeySpace
     ''' <summary>
     ''' Command bytes of the WinKeyer CW keyer's host mode. Admin commands are Admin followed by

@@ -33,16 +33,16 @@ Public Class clslk
         Dim rec As New tfccrec
         If cs = "" Then Return rec
 
-        Select Case CType(LookupType, LookupType)
-            Case LookupType.QRZXML
+        Select Case LookupType
+            Case PSKExpressSE.LookupType.QRZXML
                 If qrz Is Nothing Then qrz = New clsQRZXML
                 qrz.doLogin(ClsGlobal.mySettings.QRZXMLid, ClsGlobal.Decrypt(ClsGlobal.mySettings.QRZXMLpass, "ENCRYPTION_KEY_PLACEHOLDER"))
                 If qrz.isOnline Then rec = qrz.getCallsign(cs)
-            Case LookupType.HamQTH
+            Case PSKExpressSE.LookupType.HamQTH
                 If hamqth Is Nothing Then hamqth = New clsHamQTH
                 hamqth.doLogin(ClsGlobal.mySettings.Hamqthid, ClsGlobal.mySettings.Hamqthpass)
                 If hamqth.isOnline Then rec = hamqth.getCallsign(cs)
-            Case LookupType.FCCLookup
+            Case PSKExpressSE.LookupType.FCCLookup
                 rec = FCCLookup(cs)
         End Select
 
