@@ -203,6 +203,7 @@ Partial Public Class Form1
 
         NotifyIcon1.Icon = Me.Icon
         AfterLoad()
+        RestoreSettings()
     End Sub
 
     Private Sub SetFonts()

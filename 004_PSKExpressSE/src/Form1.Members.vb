@@ -352,6 +352,38 @@ Partial Public Class Form1
     End Sub
 #End Region
 
+#Region "Start"
+    ''' <summary>
+    ''' After AfterLoad: the mode, shift, sound card, waterfall and filter as they were saved, the
+    ''' modem started, and the switches whose setters act on the devices and the menus.
+    ''' </summary>
+    Private Sub RestoreSettings()
+        Dim s As Config = ClsGlobal.mySettings
+        cboMode.SelectedIndex = If(s.DigitalMode >= 0 AndAlso s.DigitalMode < cboMode.Items.Count, s.DigitalMode, 0)
+        cboShift.SelectedIndex = If(s.DigitalShift >= 0 AndAlso s.DigitalShift < cboShift.Items.Count, s.DigitalShift, 1)
+        SetSoundCard()
+        mm.bActive = True
+        Select Case s.WaterFallWidth
+            Case 500 : Tsbtn05k_Click(Me, EventArgs.Empty)
+            Case 1000 : Tsbtn1K_Click(Me, EventArgs.Empty)
+            Case 2000 : Tsbtn2K_Click(Me, EventArgs.Empty)
+            Case Else : Tsbtn3K_Click(Me, EventArgs.Empty)
+        End Select
+        If s.FilterSelection > 0 Then SetFilter(s.FilterSelection)
+        HideGains = s.HideGainPanel
+        ShowMarkCursor = s.ShowCursorMark
+        EnableHints = s.MacroHints
+        CenterInPassband = s.CenterInPassband
+        mnuCulture.Checked = My.Settings.SetCulture
+        InputGain.Value = CInt(InGain)
+        OutPutGain.Value = CInt(OutGain)
+        RadioEnable = s.RadioEnable
+        FENVIDEXEnable = FENVIDEXLog.Enabled
+        SolarTimer.Enabled = s.AutoSolar
+        NetworkIsAvailable = My.Computer.Network.IsAvailable
+    End Sub
+#End Region
+
 #Region "Rig"
     Private Sub UpdateFrequency(ByVal freq As Double)
         rigfreq = freq
