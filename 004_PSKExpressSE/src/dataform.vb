@@ -1,4 +1,4 @@
-Public Class DataForm
+Public Class dbTable
 
     Public Sub New()
         Dim ci As New System.Globalization.CultureInfo("en-US")
