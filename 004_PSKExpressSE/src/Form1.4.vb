@@ -534,6 +534,7 @@ Partial Public Class Form1
             mnuCTXPopWF.Items(k).Enabled = False
         Next
         myChannelBroswer = New FrmPSKBrowser
+        AddHandler myChannelBroswer.FormClosed, Sub() myChannelBroswer = Nothing
         myChannelBroswer.Show()
 
     End Sub

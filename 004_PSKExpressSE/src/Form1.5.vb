@@ -172,7 +172,10 @@ Partial Public Class Form1
 
     Private Sub MnuRadioConfigure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRadioConfigure.Click
         Dim frm As New FrmRigSetup
-        frm.ShowDialog(Me)
+        If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            mySettings.Save()
+            RadioEnable = mySettings.RadioEnable
+        End If
     End Sub
 
 
