@@ -1,0 +1,27 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports PSKExpressSE
+Imports Xunit
+
+<Collection("WinForms")>
+Public Class StartupTests
+    <Fact>
+    Public Sub MainWindowLoadsOnACleanFolderAndClosingSavesTheSettings()
+        ProgramSetup.Start()
+        Using f As New Form1
+            f.Show()
+            Application.DoEvents()
+            ' The load built the reference database from the template and made the log.
+            Assert.True(File.Exists(ClsGlobal.PKDB))
+            Assert.True(File.Exists(ClsGlobal.mySettings.DataBaseName))
+            Assert.Contains("United States", f.cboCountry.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+            Assert.Equal("bpsk", CStr(f.cboMode.SelectedItem))
+            Assert.NotNull(f.mm)
+            Assert.True(f.rxBuffer.Visible AndAlso f.txBuffer.Visible AndAlso f.mmw.Visible)
+            Assert.Equal(ClsGlobal.mySettings.MacroDef(0, 0), f.btnMacro0.Text)
+            ClsGlobal.mySettings.CWID = "startup test"
+            f.Close()
+        End Using
+        Assert.Contains("startup test", File.ReadAllText(ClsGlobal.ConfigFileName))
+    End Sub
+End Class
