@@ -2,17 +2,21 @@ Imports System.IO
 Imports PSKExpressSE
 
 ' The program's start as My.Application runs it (ClsGlobal.LoadSettings), once per test run, on a
-' data folder of its own: HOME points at a fresh folder before ClsGlobal is first touched, so
-' UserDataFolder (Documents\PSKExpress where there are common documents) lies inside it.
+' data folder of its own: the user data folder and the files ClsGlobal keeps in it point at a
+' fresh folder before the start.
 Friend Module ProgramSetup
     Private started As Boolean
 
     Public Sub Start()
         If started Then Return
         started = True
-        Dim home As String = Path.Combine(Path.GetTempPath(), "pske-tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(home)
-        Environment.SetEnvironmentVariable("HOME", home)
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "pske-tests-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        ClsGlobal.UserDataFolder = folder
+        ClsGlobal.ConfigFileName = folder & "pskexpress.json"
+        ClsGlobal.MyXMLConfigFileName = folder & "pske.xml"
+        ClsGlobal.DataErrorLogFileName = folder & "DataUpdateErrorLog.log"
+        ClsGlobal.PKDB = folder & "pskexpress.s3db"
+        ClsGlobal.MacroExportFile = folder & "MacroExport.txt"
         ClsGlobal.LoadSettings()
     End Sub
 End Module

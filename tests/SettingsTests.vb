@@ -57,7 +57,6 @@ Public Class SettingsTests
     <Fact>
     Public Sub ABrokenSettingsFileStartsWithDefaultsAndIsKeptAside()
         Dim saved As Config = ClsGlobal.mySettings
-        Dim good As String = File.ReadAllText(ClsGlobal.ConfigFileName)
         Try
             File.WriteAllText(ClsGlobal.ConfigFileName, "{ not json")
             ClsGlobal.LoadSettings()
@@ -65,7 +64,7 @@ Public Class SettingsTests
             Assert.NotNull(ClsGlobal.mySettings.MainFormProps)
             Assert.Equal("{ not json", File.ReadAllText(ClsGlobal.ConfigFileName & ".bad"))
         Finally
-            File.WriteAllText(ClsGlobal.ConfigFileName, good)
+            saved.Save()
             ClsGlobal.mySettings = saved
         End Try
     End Sub
