@@ -49,6 +49,7 @@ Namespace LogBridge
       NCJQSOParty
       NCJSprint
       KidsDay
+      NAQPSPRINT = NASprint
     End Enum
 
     ''' <summary>
@@ -57,7 +58,8 @@ Namespace LogBridge
     ''' <remarks></remarks>
     Public Enum EnuFields
       ''' <summary>
-      ''' Member order must match the Fields and FieldLabels arrays, and all three hold 52 entries.
+      ''' Member order must match the Fields and FieldLabels arrays, and all three hold 54 values
+      ''' (ExchangeField shares CQZone's).
       ''' UpdateLogField uses the enum value as an index into Fields, and ParseVisibelFields maps a
       ''' Fields index to the same index in FieldLabels.
       ''' </summary>
@@ -113,6 +115,9 @@ Namespace LogBridge
       State
       TimeOff
       TimeOn
+      SerialNumberSent
+      ExchangeSent
+      ExchangeField = CQZone
     End Enum
 
     ''' <summary>
@@ -213,7 +218,9 @@ Namespace LogBridge
                                       "SpcNum",             'TXTENTRYSPCNUM
                                       "State",              'TXTENTRYSTATE
                                       "TimeOff",            'TXTENTRYTIMEOFF
-                                      "TimeOn"}             'TXTENTRYTIMEON
+                                      "TimeOn",             'TXTENTRYTIMEON
+                                      "SerialNoS",          'TXTENTRYSERIALNOS
+                                      "ExchangeSent"}       'TXTENTRYEXCHANGESENT
 
     ''' <summary>
     ''' LOG field tags in the screen form
@@ -270,7 +277,9 @@ Namespace LogBridge
                                  "TXTENTRYSPCNUM",
                                  "TXTENTRYSTATE",
                                  "TXTENTRYTIMEOFF",
-                                 "TXTENTRYTIMEON"}
+                                 "TXTENTRYTIMEON",
+                                 "TXTENTRYSERIALNOS",
+                                 "TXTENTRYEXCHANGESENT"}
 
     ''' <summary>
     ''' Each entry is compared with the second word of the lowercased program name, so entries must
