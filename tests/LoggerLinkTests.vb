@@ -19,7 +19,7 @@ Public Class LoggerLinkTests
         Try
             log.Host = ep.Address.ToString
             log.Port = ep.Port
-            log.Enabled = True
+            SocketClientTests.OnSocketThreads(Sub() log.Enabled = True)
             Assert.True(up.Wait(30000))
             ' The logger's name picks the contest; its entry form shows the received serial number.
             Assert.True(SpinWait.SpinUntil(Function() log.CurrentProgram = LogClient.EnuContestName.NAQPSPRINT AndAlso log.HasSerialNumber, 5000))
@@ -67,7 +67,7 @@ Public Class LoggerLinkTests
         AddHandler log.Status, Sub(state) If state Then up = True Else down.Set()
         log.Host = ep.Address.ToString
         log.Port = ep.Port
-        log.Enabled = True
+        SocketClientTests.OnSocketThreads(Sub() log.Enabled = True)
         Assert.True(failed.Wait(5000))
         Assert.True(down.Wait(5000))
         Assert.False(up)

@@ -6,6 +6,20 @@ Imports LogBridge
 Imports Xunit
 
 Public Class SocketClientTests
+    ''' <summary>
+    ''' Runs connect with no SynchronizationContext, so the socket's events come on its own threads
+    ''' and not on xunit's workers, which waiting tests hold.
+    ''' </summary>
+    Friend Shared Sub OnSocketThreads(ByVal connect As Action)
+        Dim saved = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            connect()
+        Finally
+            SynchronizationContext.SetSynchronizationContext(saved)
+        End Try
+    End Sub
+
     Private Shared Function StartListener() As TcpListener
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
@@ -26,7 +40,7 @@ Public Class SocketClientTests
                                          End Sub
         AddHandler client.OnDisconnect, Sub(sNow) disconnected.Set()
         Try
-            client.Connect(ep.Address.ToString, ep.Port)
+            OnSocketThreads(Sub() client.Connect(ep.Address.ToString, ep.Port))
             Using peer = listener.AcceptTcpClient(), stream = peer.GetStream()
                 Assert.True(connected.Wait(5000))
                 Assert.True(client.Connected())
@@ -61,7 +75,7 @@ Public Class SocketClientTests
                                        number = iNumber
                                        failed.Set()
                                    End Sub
-        client.Connect(ep.Address.ToString, ep.Port)
+        OnSocketThreads(Sub() client.Connect(ep.Address.ToString, ep.Port))
         Assert.True(failed.Wait(5000))
         Assert.Equal(CInt(SocketError.ConnectionRefused), number)
         Assert.False(connected)
