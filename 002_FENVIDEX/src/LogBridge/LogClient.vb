@@ -49,6 +49,7 @@ Namespace LogBridge
       NCJQSOParty
       NCJSprint
       KidsDay
+      NAQPSPRINT = NASprint
     End Enum
 
     ''' <summary>
@@ -57,7 +58,8 @@ Namespace LogBridge
     ''' <remarks></remarks>
     Public Enum EnuFields
       ''' <summary>
-      ''' Member order must match the Fields and FieldLabels arrays, and all three hold 52 entries.
+      ''' Member order must match the Fields and FieldLabels arrays, and all three hold 54 values
+      ''' (ExchangeField shares CQZone's).
       ''' UpdateLogField uses the enum value as an index into Fields, and ParseVisibelFields maps a
       ''' Fields index to the same index in FieldLabels.
       ''' </summary>
@@ -113,6 +115,9 @@ Namespace LogBridge
       State
       TimeOff
       TimeOn
+      SerialNumberSent
+      ExchangeSent
+      ExchangeField = CQZone
     End Enum
 
     ''' <summary>
@@ -213,7 +218,9 @@ Namespace LogBridge
                                       "SpcNum",             'TXTENTRYSPCNUM
                                       "State",              'TXTENTRYSTATE
                                       "TimeOff",            'TXTENTRYTIMEOFF
-                                      "TimeOn"}             'TXTENTRYTIMEON
+                                      "TimeOn",             'TXTENTRYTIMEON
+                                      "SerialNoS",          'TXTENTRYSERIALNOS
+                                      "ExchangeSent"}       'TXTENTRYEXCHANGESENT
 
     ''' <summary>
     ''' LOG field tags in the screen form
@@ -270,7 +277,9 @@ Namespace LogBridge
                                  "TXTENTRYSPCNUM",
                                  "TXTENTRYSTATE",
                                  "TXTENTRYTIMEOFF",
-                                 "TXTENTRYTIMEON"}
+                                 "TXTENTRYTIMEON",
+                                 "TXTENTRYSERIALNOS",
+                                 "TXTENTRYEXCHANGESENT"}
 
     ''' <summary>
     ''' Each entry is compared with the second word of the lowercased program name, so entries must
@@ -778,7 +787,7 @@ Namespace LogBridge
       ' FENVIDEXInterface folder under Public Documents, so each client program keeps its own
       ' settings.
       ThisApp = "FENVIDEX_" & appname
-      UserDataFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "\FENVIDEXInterface\"
+      UserDataFolder = If(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) = "", Environment.GetFolderPath(Environment.SpecialFolder.Personal), Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments)) & "\FENVIDEXInterface\"
       Dim laadpath As String
 
       'Create data directory if it does not exist.
@@ -1219,6 +1228,7 @@ Namespace LogBridge
       opInfo.opClass = ParseFieldInXMLRecord(sData, "CLASS")
       opInfo.Section = ParseFieldInXMLRecord(sData, "SECTION")
       opInfo.State = ParseFieldInXMLRecord(sData, "STATE")
+      RaiseEvent OperatorInfo(opInfo)
     End Sub
 
     ''' <summary>
