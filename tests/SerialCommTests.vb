@@ -5,12 +5,13 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports Xunit
 
+<Collection("WinForms")>
 Public Class SerialCommTests
-    ' A pseudo-terminal pair from socat stands in for a serial device; the program opens one end.
+    ' A pseudo-terminal pair from socat stands in for a serial device. The program's end is a COM
+    ' link in the working folder, a name the program opens; the device's end is in the temp folder.
     Friend Shared Function StartPty(ByRef progEnd As String, ByRef devEnd As String) As Process
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "pty" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        progEnd = Path.Combine(dir, "COM7") : devEnd = Path.Combine(dir, "dev")
+        progEnd = "COM" & Guid.NewGuid().ToString("N").Substring(0, 12)
+        devEnd = Path.Combine(Path.GetTempPath(), progEnd & "dev")
         Dim p = Process.Start("socat", $"pty,raw,echo=0,link={progEnd} pty,raw,echo=0,link={devEnd}")
         For i = 1 To 50
             If File.Exists(progEnd) AndAlso File.Exists(devEnd) Then Exit For
@@ -18,6 +19,12 @@ Public Class SerialCommTests
         Next
         Return p
     End Function
+
+    Friend Shared Sub StopPty(socat As Process, progEnd As String, devEnd As String)
+        socat.Kill()
+        socat.WaitForExit()
+        File.Delete(progEnd) : File.Delete(devEnd)
+    End Sub
 
     <Fact>
     Public Sub WrittenCharacterArrivesUpperCased()
@@ -33,7 +40,7 @@ Public Class SerialCommTests
                 End Using
             End Using
         Finally
-            socat.Kill()
+            StopPty(socat, progEnd, devEnd)
         End Try
     End Sub
 
@@ -42,7 +49,10 @@ Public Class SerialCommTests
         Dim progEnd As String = Nothing, devEnd As String = Nothing
         Dim socat = StartPty(progEnd, devEnd)
         Try
+            ' The window has a handle, as the cluster window's has: the reader thread's characters
+            ' are handed to it through BeginInvoke.
             Dim window As New RichTextBox()
+            Dim handle = window.Handle
             Dim tnc As New SerialComm.VbSerialComm With {.DisplayWindow = window, .PortName = progEnd, .BaudRate = "9600",
                 .DataBits = "8", .Parity = "None", .StopBits = "1", .CurrentTransmissionType = SerialComm.VbSerialComm.TransmissionType.Text}
             tnc.OpenPort()
@@ -58,17 +68,14 @@ Public Class SerialCommTests
                     Assert.Equal("restart" & vbCrLf, Encoding.ASCII.GetString(b))
                     Dim spot = Encoding.ASCII.GetBytes("DX de K1ABC: 14025.0 JA1XYZ" & vbCrLf)
                     dev.Write(spot, 0, spot.Length) : dev.Flush()
-                    For i = 1 To 50
-                        If window.Text.Contains("JA1XYZ") Then Exit For
-                        Thread.Sleep(100)
-                    Next
+                    Assert.True(RunUntil(Function() window.Text.Contains("JA1XYZ")))
                     Assert.Contains("DX de K1ABC: 14025.0 JA1XYZ", window.Text)
                 End Using
             Finally
                 tnc.ClosePort()
             End Try
         Finally
-            socat.Kill()
+            StopPty(socat, progEnd, devEnd)
         End Try
     End Sub
 End Class

@@ -38,7 +38,7 @@ Public Class VbSerialComm
         Dim w = DisplayWindow
         If w Is Nothing Then Return
         If w.InvokeRequired Then
-            w.BeginInvoke(New Action(Of String)(AddressOf w.AppendText), Chr(c))
+            w.BeginInvoke(New Action(Of String)(AddressOf w.AppendText), CStr(Chr(c)))
         Else
             w.AppendText(Chr(c))
         End If
