@@ -138,7 +138,7 @@ Public Class DXCluster
       ibutton = btn.Tag
       ' An entry without "|" makes msg(1) throw.
       Dim msg() As String = ClsGlobal.ClusterMacros(ibutton).Split("|")
-      Cluster.SendData(msg(1) & vbCrLf)
+      If isTNC Then tnc.WriteData(msg(1) & vbCrLf) Else Cluster.SendData(msg(1) & vbCrLf)
     Else
       ClusterMacroEditorvb.MacroId = btn.Tag
       If ClusterMacroEditorvb.ShowDialog = DialogResult.OK Then

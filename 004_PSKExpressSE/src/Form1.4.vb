@@ -259,7 +259,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MnuOptionSendDXSpot_Click(sender As Object, e As EventArgs) Handles mnuOptionSendDXSpot.Click
-
+        ' The current QSO as a spot: the call, the radio frequency in kHz and the mode.
+        If edCall.Text <> "" Then Cluster.SendDX(edCall.Text, (rigfreq / 1000).ToString("0.0", Globalization.CultureInfo.InvariantCulture), FormatMode(cboMode.SelectedItem, cboSpeed.SelectedItem))
     End Sub
 
 

@@ -121,6 +121,7 @@ Partial Public Class Form1
                 Else
                     newFreq = freq - offset
                 End If
+                myrig.SetFreq(newFreq)
             ElseIf FENVIDEXEnable And FENVIDEXLog.IsRigResponse Then
                 Dim freq As Double = Double.Parse(FENVIDEXLog.GetFrequency, CultureInfo.CreateSpecificCulture("en-US")) * 1000000
                 If isLSB = True Then
@@ -209,7 +210,7 @@ Partial Public Class Form1
             FENVIDEXLog.UpdateFrequency(freq)
 
         ElseIf RadioEnable Then
-            myrig.CurrentFreq = Double.Parse(freq, CultureInfo.CreateSpecificCulture("en-US")) * 1000000
+            myrig.SetFreq(Double.Parse(freq, CultureInfo.CreateSpecificCulture("en-US")) * 1000000)
         End If
 
 

@@ -1,0 +1,61 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Threading
+Imports System.Windows.Forms
+Imports PSKExpressSE
+Imports Xunit
+
+' The DX cluster window as Windows > DX Cluster opens it from the main window, on the cluster
+' stand-in, with radio control on the stand-in rig.
+<Collection("WinForms")>
+Public Class ClusterTests
+    <Fact>
+    Public Sub SpotFromAnotherClientIsListedTunesTheRigAndTheQSOGoesOutAsASpot()
+        ProgramSetup.Start()
+        Dim server As New ClusterServer.ClusterServer(0)
+        server.Start()
+        Dim saved = SynchronizationContext.Current
+        ' As under Application.Run: the socket's events come through the window's message loop.
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        ClsGlobal.mySettings.ClusterAddress = "127.0.0.1:" & server.Port
+        ClsGlobal.mySettings.ClusterUserID = "W1TST"
+        ' The main window is Form1's default instance, which the cluster window refers to.
+        Dim f = PSKExpressSE.My.MyProject.Forms.Form1
+        Try
+            f.Show()
+            f.RadioEnable = True
+            f.DXClusterToolStripMenuItem.PerformClick()
+            Dim cluster = Application.OpenForms.OfType(Of DXCluster).Single()
+            Assert.True(RunUntil(Function() cluster.rxBuffer.Text.Contains("Hello W1TST")))
+
+            Using other As New TcpClient("127.0.0.1", server.Port)
+                Dim w As New StreamWriter(other.GetStream(), Encoding.ASCII) With {.AutoFlush = True}
+                w.Write("K2SEC" & vbCrLf & "DX 14025.0 JA1XYZ CQ test" & vbCrLf)
+                Assert.True(RunUntil(Function() cluster.ListView1.Items.Count = 1))
+            End Using
+            Dim spot = cluster.ListView1.Items(0)
+            Assert.Equal({"JA1XYZ", "14025.0", Date.UtcNow.ToString("dd-MMM-yyyy"), "CQ test", "K2SEC"},
+                         {spot.Text, spot.SubItems(1).Text, spot.SubItems(2).Text, spot.SubItems(4).Text, spot.SubItems(5).Text})
+            Assert.Matches("^\d{4}Z$", spot.SubItems(3).Text)
+
+            ' A click on the spot tunes the rig, and its poll brings the frequency into the display.
+            spot.Selected = True
+            Assert.True(RunUntil(Function() f.lblContestFreq.Text = "14.02500" AndAlso CStr(f.cboBand.SelectedItem) = "20M"))
+            RunUntil(Function() False, 1.5)
+            Assert.Equal("14.02500", f.lblContestFreq.Text)
+
+            f.edCall.Text = "ZL1AAA"
+            f.mnuOptionSendDXSpot.PerformClick()
+            Assert.True(RunUntil(Function() cluster.ListView1.Items.Count = 2))
+            Assert.Equal({"ZL1AAA", "14025.0", "W1TST"},
+                         {cluster.ListView1.Items(0).Text, cluster.ListView1.Items(0).SubItems(1).Text, cluster.ListView1.Items(0).SubItems(5).Text})
+            cluster.Close()
+        Finally
+            f.RadioEnable = False
+            f.Close()
+            SynchronizationContext.SetSynchronizationContext(saved)
+            server.Stop()
+        End Try
+    End Sub
+End Class
