@@ -58,3 +58,28 @@ Public Class RigCatTests
         Assert.True(Arrives(types, "Stand-in rig 2"))
     End Sub
 End Class
+
+' Radio control from the main window: the band buttons and the rig buttons, through the poll.
+<Collection("WinForms")>
+Public Class RigControlTests
+    <Fact>
+    Public Sub BandButtonTunesTheRigAndRig2IsTheSecondRadio()
+        ProgramSetup.Start()
+        Using f As New PSKExpressSE.Form1
+            f.Show()
+            Try
+                f.RadioEnable = True
+                Assert.True(UiHelpers.RunUntil(Function() f.lblRigName.Text = "Stand-in rig 1"))
+                ' The 40M button's anchor for the current mode (bpsk).
+                f.Button3.PerformClick()
+                Assert.True(UiHelpers.RunUntil(Function() f.lblContestFreq.Text = "7.07000" AndAlso CStr(f.cboBand.SelectedItem) = "40M"))
+                f.rbRig2.PerformClick()
+                Assert.True(UiHelpers.RunUntil(Function() f.lblRigName.Text = "Stand-in rig 2" AndAlso f.lblContestFreq.Text = "14.07000"))
+                f.rbRig1.PerformClick()
+            Finally
+                f.RadioEnable = False
+                f.Close()
+            End Try
+        End Using
+    End Sub
+End Class

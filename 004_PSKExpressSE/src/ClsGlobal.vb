@@ -1520,9 +1520,9 @@ Class ClsGlobal
     Public Shared defaultColorFFT() As Color = {Color.Black, Color.Lime, Color.White, Color.Gray, Color.Aqua, Color.Blue}
 
     Public Shared rttyshift() As Double = {85.0, 170.0, 185.0, 200.0, 425.0, 450.0, 850.0} ' v1.16
-    Public Shared ReadOnly ganchorfreqPSK() As String = New String() {1.835, 3.58, 7.07, 10.142, 14.07, 18.1, 21.07, 24.92, 28.12, 50.29, 144.144, 432.2}
-    Public Shared ReadOnly ganchorfreqRTTY() As String = New String() {1.832, 3.59, 7.04, 10.113, 14.081, 18.103, 21.035, 24.898, 28.081, 50.108, 144.109, 421.1}
-    Public Shared ReadOnly ganchorfreqMFSK() As String = New String() {1.8385, 3.5825, 7.0725, 10.141, 14.076, 18.103, 21.0865, 24.9215, 28.076, 50.0865, 144.1355, 423.1355}
+    Public Shared ReadOnly ganchorfreqPSK() As String = New String() {1.835, 3.58, 5.357, 7.07, 10.142, 14.07, 18.1, 21.07, 24.92, 28.12, 50.29, 144.144, 222.07, 432.2}
+    Public Shared ReadOnly ganchorfreqRTTY() As String = New String() {1.832, 3.59, 5.357, 7.04, 10.113, 14.081, 18.103, 21.035, 24.898, 28.081, 50.108, 144.109, 222.07, 421.1}
+    Public Shared ReadOnly ganchorfreqMFSK() As String = New String() {1.8385, 3.5825, 5.357, 7.0725, 10.141, 14.076, 18.103, 21.0865, 24.9215, 28.076, 50.0865, 144.1355, 222.07, 423.1355}
 
     Public Shared TableList As New ArrayList
     Public Shared TableListMaster As New ArrayList
