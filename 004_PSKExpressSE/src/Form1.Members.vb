@@ -70,6 +70,9 @@ Partial Public Class Form1
             btnTXRX.BackColor = Color.Red
             SetPTT(True)
             If Not IsTinyFSK AndAlso Not IsWinKey Then mm.SetTX(1)
+            ' TinyFSK keys its transmitter on "[", sends what follows, and unkeys on "]" once its
+            ' buffer is sent, or at once on "\".
+            If IsTinyFSK Then TinyFSK.Write("[")
             SendTXBuffer()
         Else
             TXState = False
@@ -78,8 +81,10 @@ Partial Public Class Form1
             If abort Then
                 txSent = txBuffer.TextLength
                 If Not IsTinyFSK AndAlso Not IsWinKey Then mm.SetTX(0)
+                If IsTinyFSK Then TinyFSK.Write("\")
                 SetPTT(False)
             ElseIf IsTinyFSK OrElse IsWinKey Then
+                If IsTinyFSK Then TinyFSK.Write("]")
                 SetPTT(False)
             Else
                 ' The PTT drops when the modem reports that it is back on receive.

@@ -12,8 +12,9 @@ Namespace WinKeySpace
         Public Const AdminEcho As Byte = &H4
         Public Const AdminGetMinorRevision As Byte = &H17
         Public Const LoadDefaults As Byte = &HF
-        ' Status bytes the keyer sends on its own have the top two bits set (&HC0).
-        Public Const StatusMask As Byte = &HC0
+        ' The bytes the keyer sends on its own have the top bit set: status (11xxxxxx) and
+        ' speed pot (10xxxxxx).
+        Public Const Unsolicited As Byte = &H80
     End Module
 End Namespace
 
@@ -84,7 +85,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The next byte from the keyer that is not a status byte, or -1 after a second.
+    ''' The next byte from the keyer that is not a status or speed-pot byte, or -1 after a second.
     ''' </summary>
     Private Function WinKeyRead() As Integer
         WinKey.ReadTimeout = 1000
@@ -96,7 +97,7 @@ Partial Public Class Form1
                 Return -1
             End Try
             If b < 0 Then Return -1
-            If (b And StatusMask) <> StatusMask Then Return b
+            If (b And Unsolicited) = 0 Then Return b
         Loop
     End Function
 End Class
