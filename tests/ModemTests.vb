@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Drawing
-Imports System.Threading
 Imports System.Windows.Forms
 Imports AxMMVARILib
 Imports Xunit
@@ -15,16 +14,6 @@ Public Class ModemTests
         form.Controls.Add(control)
         CType(control, ISupportInitialize).EndInit()
         Return control
-    End Function
-
-    ' Runs the form's messages (the modem's timer among them) until done holds or the time is up.
-    Private Shared Function RunUntil(done As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
-        Dim limit = DateTime.Now.AddSeconds(seconds)
-        Do Until done() OrElse DateTime.Now > limit
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
     End Function
 
     <Fact>

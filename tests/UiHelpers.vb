@@ -34,6 +34,27 @@ Friend Module UiHelpers
         Return seen
     End Function
 
+    ' Runs action on this thread; when it opens a modal window of type T, handle gets it to fill in
+    ' and must close it (its buttons' PerformClick, or DialogResult).
+    Public Sub OnDialog(Of T As Form)(action As Action, handle As Action(Of T))
+        Using tm As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
+                                    If f IsNot Nothing Then tm.Stop() : handle(f)
+                                End Sub
+            tm.Start()
+            action()
+        End Using
+    End Sub
+
+    ' Raises the mouse events that a click of button at (x, y) of c gives.
+    Public Sub MouseClick(c As Control, button As MouseButtons, Optional x As Integer = 2, Optional y As Integer = 2)
+        Dim args As New MouseEventArgs(button, 1, x, y, 0)
+        For Each name In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
+        Next
+    End Sub
+
     ' Mono draws a message box's text itself and keeps it in a field of its own.
     Private Function MessageText(f As Form) As IEnumerable(Of String)
         Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

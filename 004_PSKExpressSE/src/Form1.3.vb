@@ -121,12 +121,17 @@ Partial Public Class Form1
         edGrid.Text = FormatGrid(edGrid.Text)
         ' A grid that FormatGrid empties leaves the previous distance and bearing on show.
         If edGrid.Text = "" Then Exit Sub
-        ' CInt rounds to the nearest whole number, with ties going to even.
-        dt = CInt(MaidenheadLocator.Distance(mySettings.Grid, edGrid.Text) * distCVT(mySettings.DistType)).ToString()
-        az = CInt(MaidenheadLocator.Azimuth(mySettings.Grid, edGrid.Text)).ToString()
-        lblGeo.Text = dt & distCVS(mySettings.DistType) & "@ " & az & " Degrees"
-        ' Keeps the label's right edge at x = 650 as its width changes.
-        lblGeo.Left = 650 - lblGeo.Width
+        Try
+            ' CInt rounds to the nearest whole number, with ties going to even.
+            dt = CInt(MaidenheadLocator.Distance(mySettings.Grid, edGrid.Text) * distCVT(mySettings.DistType)).ToString()
+            az = CInt(MaidenheadLocator.Azimuth(mySettings.Grid, edGrid.Text)).ToString()
+            lblGeo.Text = dt & distCVS(mySettings.DistType) & "@ " & az & " Degrees"
+            ' Keeps the label's right edge at x = 650 as its width changes.
+            lblGeo.Left = 650 - lblGeo.Width
+        Catch ex As ArgumentException
+            ' No grid of our own (Personal setup), or this one is no locator: no distance.
+            lblGeo.Text = ""
+        End Try
 
         If FENVIDEXEnable Then
             FENVIDEXLog.UpdateLogField(LogBridge.LogClient.EnuFields.Grid, edGrid.Text)

@@ -48,7 +48,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ClusterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClusterToolStripMenuItem.Click
-        ' The cluster's macros, one "label|command" a line, in an editable list.
+        ' There is no cluster table: the cluster's macros, one "label|command" a line (DXCluster edits them).
         Dim f As New frmlook
         f.Show()
         f.Process(String.Join(vbCrLf, ClsGlobal.ClusterMacros))
@@ -149,11 +149,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' A notch at the clicked frequency, listed in the first free notch item.
+    ''' A notch at the clicked frequency, listed in the first free notch item: one still "None" or
+    ''' hidden by removing its notch (Visible is False for all while the menu is closed).
     ''' </summary>
     Private Sub AddNotchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddNotchToolStripMenuItem.Click
         For Each item As ToolStripMenuItem In {mnuNotches1, mnuNotches2, mnuNotches3, mnuNotches4, mnuNothces5, mnuNotches6, mnuNotches7}
-            If Not item.Visible Then
+            If Not item.Available OrElse Not IsNumeric(item.Text.Split(" "c)(0)) Then
                 mm.AddNotchFreq(wfClickFreq)
                 item.Text = wfClickFreq.ToString & " Hz"
                 item.Visible = True
@@ -356,7 +357,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ContentsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContentsToolStripMenuItem.Click
-        ShowInWebBrowser(ClsGlobal.mySettings.HelpURL)
+        Try
+            ShowInWebBrowser(ClsGlobal.mySettings.HelpURL)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' No web browser on this machine.
+            MessageBox.Show(Me, "No web browser could open " & ClsGlobal.mySettings.HelpURL, "Contents")
+        End Try
     End Sub
 
     ''' <summary>

@@ -1,7 +1,8 @@
 // Stands in for the MMVARI view ActiveX control (MMVARILib.XMMVViewClass: waterfall, spectrum and
 // frequency-error views), which cannot be had here: no COM. It keeps what is set, draws a blank
 // picture on each Draw (there is no sound to show), and a left click reports the audio frequency
-// under the mouse with OnLMouseUp, the shown band being wWidthFreq Hz wide from the left edge.
+// under the mouse with OnLMouseUp (a right click with OnRMouseUp), the shown band being wWidthFreq
+// Hz wide from the left edge.
 namespace MMVARIStandIn
 {
     using System.Collections.Generic;
@@ -61,11 +62,11 @@ namespace MMVARIStandIn
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);
+            short wFreq = (short)(e.X * wWidthFreq / System.Math.Max(1, ClientSize.Width));
             if (e.Button == MouseButtons.Left)
-            {
-                short wFreq = (short)(e.X * wWidthFreq / System.Math.Max(1, ClientSize.Width));
                 this.Fire<_DXMMVViewEvents>(sink => sink.OnLMouseUp(wFreq));
-            }
+            else if (e.Button == MouseButtons.Right)
+                this.Fire<_DXMMVViewEvents>(sink => sink.OnRMouseUp(wFreq));
         }
     }
 }
