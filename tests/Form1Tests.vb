@@ -145,6 +145,10 @@ Public Class Form1Tests
                      f.cboCountry.SelectedItem = "Japan"
                      f.DXCCToolStripMenuItem1.PerformClick()
                      Dim worked = PSKExpressSE.My.MyProject.Forms.FrmWorked
+                     ' FrmWorked fills its grid from a worker thread (issue 16 marshals it): its
+                     ' window is not painted until the rows are there.
+                     Threading.SpinWait.SpinUntil(Function() worked.DataGridView1.Rows.Count >= 4, 3000)
+                     Threading.Thread.Sleep(300)
                      Assert.True(RunUntil(Function() worked.DataGridView1.Rows.Count >= 4 AndAlso
                                               CStr(worked.DataGridView1.Rows(0).Cells(2).Value) = "JA1XYZ"))
                      Assert.Equal("Japan", worked.lblQTH.Text)

@@ -6,10 +6,18 @@ Imports PSKExpressSE
 ' fresh folder before the start.
 Friend Module ProgramSetup
     Private started As Boolean
+    Private ReadOnly startLock As New Object
 
     Public Sub Start()
-        If started Then Return
-        started = True
+        ' Tests outside the WinForms collection run beside it: the first start finishes before any
+        ' other goes on.
+        SyncLock startLock
+            If Not started Then StartOnce()
+            started = True
+        End SyncLock
+    End Sub
+
+    Private Sub StartOnce()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "pske-tests-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
         ClsGlobal.UserDataFolder = folder
         ClsGlobal.ConfigFileName = folder & "pskexpress.json"
