@@ -45,7 +45,8 @@ Public Class SerialDeviceTests
                 f.cboMode.SelectedItem = "WINKEY"
                 Assert.Equal($"WK3 {SerialDevices.WinKeyer.MajorVersion}.{SerialDevices.WinKeyer.MinorVersion:00}", f.mnuWinkey.Text)
                 Assert.True(keyer.HostOpen)
-                Assert.Equal(ClsGlobal.mySettings.CWSpeed, keyer.Speed)
+                ' The defaults reach the keyer after the reply to host open: wait for them.
+                Assert.True(RunUntil(Function() keyer.Speed = ClsGlobal.mySettings.CWSpeed))
                 f.txBuffer.Text = "cq test"
                 f.mnuOptionTX.PerformClick()
                 Assert.True(RunUntil(Function() keyer.Received = "CQ TEST"))

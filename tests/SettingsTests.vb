@@ -3,6 +3,8 @@ Imports System.Drawing
 Imports PSKExpressSE
 Imports Xunit
 
+' It swaps the program's settings, so it does not run beside the Form1 tests.
+<Collection("WinForms")>
 Public Class SettingsTests
     Public Sub New()
         ProgramSetup.Start()

@@ -289,7 +289,7 @@ Partial Public Class Form1
         ShowTXDisplay = Not ShowTXDisplay
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button13.Click, Button12.Click, Button11.Click, Button10.Click, Button9.Click, Button8.Click, Button7.Click, Button6.Click, Button5.Click, Button4.Click, Button3.Click, Button2.Click, Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button14.Click, Button13.Click, Button12.Click, Button11.Click, Button10.Click, Button9.Click, Button8.Click, Button7.Click, Button6.Click, Button5.Click, Button4.Click, Button3.Click, Button2.Click, Button1.Click
         ' The button Tag picks the anchor frequency for the current mode. Any mode other than BPSK
         ' or RTTY uses the MFSK table.
         Dim tag As Integer = CType(sender, Button).Tag
