@@ -905,6 +905,7 @@ Class ClsGlobal
             Next
             Dim columns As Integer = dgv.Columns.Count - 1
             For i As Integer = 0 To dgv.Rows.Count - 1
+                If dgv.Rows(i).IsNewRow Then Continue For
                 dr = ds.Tables.Item("Awards").Rows.Add()
                 For Each col As DataGridViewColumn In dgv.Columns
                     dr.Item(col.Index) = dgv.Rows(i).Cells(col.Index).Value
@@ -932,7 +933,7 @@ Class ClsGlobal
             If filter Is Nothing Then
                 dra = ds.Tables(0).Select()
             Else
-                dra = ds.Tables(0).Select(filter.Replace("%", ""))
+                dra = ds.Tables(0).Select(filter)
             End If
             For Each drow As DataRow In dra
                 list.Add(DoRowToADIF(drow))
@@ -1274,7 +1275,7 @@ Class ClsGlobal
             objWriter.WriteLine(strFinalRow)
         End If
         For intRowCount As Integer = 0 To intRow
-
+            If DataGridView.Rows(intRowCount).IsNewRow Then Continue For
             strFinalRow = ""
             For intColumnCount As Integer = 0 To intColumn
                 If IsDBNull(DataGridView.Rows(intRowCount).Cells(intColumnCount).Value) Then

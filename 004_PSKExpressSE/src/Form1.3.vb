@@ -507,7 +507,7 @@ Partial Public Class Form1
 
             Dim result = saveFileDialog1.ShowDialog()
             If result = DialogResult.OK Then
-                ExportType.ShowDialog()
+                If ExportType.ShowDialog() <> DialogResult.OK Then Exit Sub
                 adate = ExportType.ExportDateStart
                 bdate = ExportType.ExportDateStop
                 UpdateLOTW = ExportType.cbUpdateLOTW.Checked
@@ -565,6 +565,7 @@ Partial Public Class Form1
                             aline = "update " & mySettings.Logname
                             aline &= " SET LOTWSentDate='" & LOTWDate & "',"
                             aline &= "LOTWSent=1 where pkey='" & row("pkey").ToString & "'"
+                            myData.ExecuteNonQuery(aline, mySettings.DataBaseName)
                         End If
 
                     End If

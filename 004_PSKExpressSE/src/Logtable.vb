@@ -22,6 +22,9 @@ Public Class Logtable
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        ' Mono sizes a tool strip text box by its text, which leaves the empty filter box no width:
+        ' it keeps the designer's 100.
+        txtFilter.TextBox.MinimumSize = New Size(100, 0)
     End Sub
     Private Sub Logtable_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If props IsNot Nothing Then
@@ -59,8 +62,8 @@ Public Class Logtable
         If ans = DialogResult.Yes Then
             ExportCSV(dgv)
         ElseIf ans = DialogResult.No Then
-            ' This passes the last filter string built from the column list, which is Nothing
-            ' until one has been applied.
+            ' This passes the filter string built from the column list, which is Nothing while
+            ' none is applied.
             ExportADIF(dgv, filter)
         End If
     End Sub
@@ -74,6 +77,7 @@ Public Class Logtable
             txtFilter.Enabled = False
             cboFilter.Enabled = False
             BindingSource1.Filter = String.Empty
+            filter = Nothing
             txtFilter.Clear()
             cboFilter.Text = String.Empty
         End If
@@ -146,9 +150,28 @@ Public Class Logtable
     ''' between rows saves without pressing Update.
     ''' </summary>
     Private Sub BindingSource1_CurrentChanged(sender As Object, e As EventArgs) Handles BindingSource1.CurrentChanged
+        ' Mono's grid keeps the new row it is left without input; a row with no call is dropped.
+        For Each r As DataRow In ds.Tables(mySettings.Logname).Select("Callsign IS NULL", "", DataViewRowState.Added)
+            r.Delete()
+        Next
         If ds.HasChanges Then
             ' Update DB
             da.Update(ds, mySettings.Logname)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Uploads the right-clicked QSO to eQSL with the account's header, as the floating log's
+    ''' real-time upload does.
+    ''' </summary>
+    Private Sub SendToEQSLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SendToEQSLToolStripMenuItem.Click
+        If SelectedRow < 0 OrElse SelectedRow >= dgv.Rows.Count OrElse dgv.Rows(SelectedRow).IsNewRow Then Exit Sub
+        Dim row As DataRowView = dgv.Rows(SelectedRow).DataBoundItem
+        Dim adif As String = "<ADIF_VER:4>2.00"
+        adif &= "<EQSL_USER:" & Len(mySettings.EQSLuser).ToString() & ">" & mySettings.EQSLuser
+        adif &= "<EQSL_PSWD:" & Len(mySettings.EQSLPass).ToString() & ">" & mySettings.EQSLPass
+        If Len(mySettings.EQSLQTHName) > 0 Then adif &= "<APP_EQSL_QTH_NICKNAME:" & mySettings.EQSLQTHName.Length.ToString() & ">" & mySettings.EQSLQTHName
+        adif &= "<EOH>" & DoRowToADIF(row.Row)
+        If SendEQSL(adif) Then MessageBox.Show("The QSO with " & row("Callsign").ToString & " was sent to EQSL", "EQSL")
     End Sub
 End Class

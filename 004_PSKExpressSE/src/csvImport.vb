@@ -131,6 +131,54 @@ Public Class csvImport
         End If
     End Sub
 
+    ''' <summary>
+    ''' Adds each line of the file to the open log: every source field that has a destination
+    ''' field goes into that column of the QSO, and the QSOs are written in one batch. A line that
+    ''' lacks a mapped field refuses the whole file.
+    ''' </summary>
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If filename = "" Then Exit Sub
+        Dim sources As New List(Of Integer)
+        Dim columns As New List(Of Reflection.FieldInfo)
+        For i As Integer = 0 To numInputFields - 1
+            If cboInputFields(i).SelectedIndex >= 0 AndAlso cboOuputFields(i).SelectedIndex >= 0 Then
+                ' The record's fields are the log's column names without "_"; the table numbers
+                ' pkey itself, so it takes nothing.
+                Dim column = GetType(DataAccess.TLogRec).GetField(cboOuputFields(i).SelectedItem.ToString.Replace("_", ""),
+                                 Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+                If column IsNot Nothing Then
+                    sources.Add(cboInputFields(i).SelectedIndex)
+                    columns.Add(column)
+                End If
+            End If
+        Next
+        If sources.Count = 0 Then
+            MessageBox.Show("Choose a destination field for at least one source field", "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        Dim entries As New List(Of String)
+        For n As Integer = If(cbHeader.Checked, 1, 0) To inputfile.Length - 1
+            If inputfile(n).Trim = "" Then Continue For
+            Dim data As String() = ClsGlobal.SplitCsv(inputfile(n))
+            Dim rec As Object = New DataAccess.TLogRec
+            For k As Integer = 0 To sources.Count - 1
+                If sources(k) >= data.Length Then
+                    MessageBox.Show("Line " & (n + 1).ToString & " has no field " & SourceFieldNames(sources(k)) & "; nothing was imported.",
+                                    "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+                If columns(k).FieldType Is GetType(Integer) Then
+                    columns(k).SetValue(rec, CInt(Val(data(sources(k)))))
+                Else
+                    columns(k).SetValue(rec, data(sources(k)))
+                End If
+            Next
+            entries.Add(ClsGlobal.myData.FormatRecord(rec, ClsGlobal.mySettings.Logname))
+        Next
+        ClsGlobal.myData.ExecuteBatch(entries, ClsGlobal.mySettings.DataBaseName)
+        MessageBox.Show("Import complete with " & entries.Count.ToString & " records", "Import Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ' Closing raises FormClosing, which saves the window placement.
         Me.Close()

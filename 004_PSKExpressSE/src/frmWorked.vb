@@ -34,8 +34,10 @@ Public Class FrmWorked
     Private Sub DoWork(c As clsWKD)
 
         Worked_stru = c
-        DataGridView1.Rows.Clear()
-        lblBand.Text = Worked_stru.band
+        ' This runs on a worker thread: the queries run here, the window's controls are set on
+        ' the UI thread.
+        Invoke(Sub() DataGridView1.Rows.Clear())
+        Invoke(Sub() lblBand.Text = Worked_stru.band)
 
         Dim rttysql, pskSql, mfsksql As String
         Dim rttyRow, pskrow, mfskrow As DataTable
@@ -48,7 +50,7 @@ Public Class FrmWorked
 
             mfsksql = arrldxsql.Replace("%band%", SqlEscape(Worked_stru.band)).Replace("%mode", "mfsk").Replace("%DX%", SqlEscape(Worked_stru.country)).Replace("table", Worked_stru.table)
             mfskrow = Worked_stru.da.GetDataTable(mfsksql, Worked_stru.database, Worked_stru.table)
-            lblQTH.Text = Worked_stru.country
+            Invoke(Sub() lblQTH.Text = Worked_stru.country)
         Else
             rttysql = arrlussql.Replace("%band%", SqlEscape(Worked_stru.band)).Replace("%mode", "rtty").Replace("%DX%", SqlEscape(Worked_stru.state)).Replace("table", Worked_stru.table)
             rttyRow = Worked_stru.da.GetDataTable(rttysql, Worked_stru.database, Worked_stru.table)
@@ -58,7 +60,7 @@ Public Class FrmWorked
 
             mfsksql = arrlussql.Replace("%band%", SqlEscape(Worked_stru.band)).Replace("%mode", "mfsk").Replace("%DX%", SqlEscape(Worked_stru.state)).Replace("table", Worked_stru.table)
             mfskrow = Worked_stru.da.GetDataTable(mfsksql, Worked_stru.database, Worked_stru.table)
-            lblQTH.Text = Worked_stru.country & ":" & Worked_stru.state
+            Invoke(Sub() lblQTH.Text = Worked_stru.country & ":" & Worked_stru.state)
         End If
         Dim row As String = "ARRL,"
         'Populate an Array
@@ -79,7 +81,7 @@ Public Class FrmWorked
         Else
             row &= ""
         End If
-        DataGridView1.Rows.Add(row.Split(","))
+        Invoke(Sub() DataGridView1.Rows.Add(row.Split(",")))
 
 
         'Repeat for 10-10
@@ -123,7 +125,7 @@ Public Class FrmWorked
         Else
             row &= ""
         End If
-        DataGridView1.Rows.Add(row.Split(","))
+        Invoke(Sub() DataGridView1.Rows.Add(row.Split(",")))
 
         If Worked_stru.state.Equals("") Then
             rttysql = epcdxsql.Replace("%band%", SqlEscape(Worked_stru.band)).Replace("%mode", "rtty").Replace("%DX%", SqlEscape(Worked_stru.country)).Replace("table", Worked_stru.table)
@@ -166,7 +168,7 @@ Public Class FrmWorked
         Else
             row &= ""
         End If
-        DataGridView1.Rows.Add(row.Split(","))
+        Invoke(Sub() DataGridView1.Rows.Add(row.Split(",")))
 
         If Worked_stru.state.Equals("") Then
             rttysql = p070dxsql.Replace("%band%", SqlEscape(Worked_stru.band)).Replace("%mode", "rtty").Replace("%DX%", SqlEscape(Worked_stru.country)).Replace("table", Worked_stru.table)
@@ -208,10 +210,10 @@ Public Class FrmWorked
         Else
             row &= ""
         End If
-        DataGridView1.Rows.Add(row.Split(","))
+        Invoke(Sub() DataGridView1.Rows.Add(row.Split(",")))
 
 
-        DataGridView1.AutoResizeColumns()
+        Invoke(Sub() DataGridView1.AutoResizeColumns())
     End Sub
     Private Worked_stru As clsWKD
     Public Sub Execute(c As clsWKD)
