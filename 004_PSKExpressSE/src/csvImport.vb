@@ -141,13 +141,14 @@ Public Class csvImport
         Dim sources As New List(Of Integer)
         Dim columns As New List(Of Reflection.FieldInfo)
         For i As Integer = 0 To numInputFields - 1
-            If cboInputFields(i).SelectedIndex >= 0 AndAlso cboOuputFields(i).SelectedIndex >= 0 Then
+            Dim source As Integer = Array.IndexOf(SourceFieldNames, cboInputFields(i).Text)
+            If source >= 0 AndAlso DestinationFieldNames.Contains(cboOuputFields(i).Text) Then
                 ' The record's fields are the log's column names without "_"; the table numbers
                 ' pkey itself, so it takes nothing.
-                Dim column = GetType(DataAccess.TLogRec).GetField(cboOuputFields(i).SelectedItem.ToString.Replace("_", ""),
+                Dim column = GetType(DataAccess.TLogRec).GetField(cboOuputFields(i).Text.Replace("_", ""),
                                  Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If column IsNot Nothing Then
-                    sources.Add(cboInputFields(i).SelectedIndex)
+                    sources.Add(source)
                     columns.Add(column)
                 End If
             End If
@@ -160,7 +161,8 @@ Public Class csvImport
         For n As Integer = If(cbHeader.Checked, 1, 0) To inputfile.Length - 1
             If inputfile(n).Trim = "" Then Continue For
             Dim data As String() = ClsGlobal.SplitCsv(inputfile(n))
-            Dim rec As Object = New DataAccess.TLogRec
+            ' A ValueType keeps one boxed record: Visual Basic copies one held as Object when it is passed.
+            Dim rec As ValueType = New DataAccess.TLogRec
             For k As Integer = 0 To sources.Count - 1
                 If sources(k) >= data.Length Then
                     MessageBox.Show("Line " & (n + 1).ToString & " has no field " & SourceFieldNames(sources(k)) & "; nothing was imported.",
