@@ -731,6 +731,7 @@ Class ClsGlobal
     Public Shared Sub WriteContestItems()
         Dim path As String = UserDataFolder & "\ContestItems"
         If ClsGlobal.FileExists(path) Then
+            If ClsGlobal.FileExists(path & ".bak") Then IO.File.Delete(path & ".bak")
             IO.File.Move(path, path & ".bak")
         End If
         Dim c As String
@@ -738,8 +739,8 @@ Class ClsGlobal
         For Each line As _ContestConfig In ContestItems
             c = line.ContestName & "|"
             c &= line.DupeFileName & "|"
-            c &= line.StartDateTime.ToString("MM/dd/yyyy hh:mm:ss") & "|"
-            c &= line.StopDateTime.ToString("MM/dd/yyyy hh:mm:ss") & "|"
+            c &= line.StartDateTime.ToString("MM/dd/yyyy HH:mm:ss") & "|"
+            c &= line.StopDateTime.ToString("MM/dd/yyyy HH:mm:ss") & "|"
             c &= line.SerialNumber & "|"
             c &= line.CurrentSerialNumber & "|"
             c &= line.DupeCallBand

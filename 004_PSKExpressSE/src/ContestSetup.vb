@@ -49,6 +49,58 @@ Public Class ContestSetup
     Me.BackColor = ClsGlobal.mySettings.FormBackground
     Me.ForeColor = ClsGlobal.mySettings.LogLabelFontColor
 
+    ' The saved contests are offered by name; the current one is shown.
+    ClsGlobal.ReadContestItems()
+    For Each c As ClsGlobal._ContestConfig In ClsGlobal.ContestItems
+      txt_ContestName.Items.Add(c.ContestName)
+    Next
+    If ClsGlobal.mySettings.CurrentContest >= 0 AndAlso ClsGlobal.mySettings.CurrentContest < ClsGlobal.ContestItems.Count Then
+      txt_ContestName.SelectedIndex = ClsGlobal.mySettings.CurrentContest
+    End If
+  End Sub
+
+  Private Sub Txt_ContestName_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txt_ContestName.SelectedIndexChanged
+    If txt_ContestName.SelectedIndex < 0 Then Exit Sub
+    Dim c As ClsGlobal._ContestConfig = ClsGlobal.ContestItems(txt_ContestName.SelectedIndex)
+    txt_DupeFileName.Text = c.DupeFileName
+    DateTimePicker_StartDate.Value = c.StartDateTime
+    DateTimePicker_StartTime.Value = c.StartDateTime
+    DateTimePicker_StopDate.Value = c.StopDateTime
+    DateTimePicker_StopTime.Value = c.StopDateTime
+    cb_SerialNumber.Checked = c.SerialNumber
+    rb_DupeCallBand.Checked = c.DupeCallBand
+    rb_DupeCall.Checked = Not c.DupeCallBand
+  End Sub
+
+  ''' <summary>
+  ''' Keeps the contest under its name, replacing one saved under the same name, and makes it the
+  ''' current contest. A contest needs a name.
+  ''' </summary>
+  Private Sub Btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
+    If txt_ContestName.Text.Trim = "" Then
+      DialogResult = DialogResult.None
+      txt_ContestName.Focus()
+      Exit Sub
+    End If
+    Dim c As New ClsGlobal._ContestConfig With {
+      .ContestName = txt_ContestName.Text.Trim,
+      .DupeFileName = txt_DupeFileName.Text,
+      .StartDateTime = DateTimePicker_StartDate.Value.Date + DateTimePicker_StartTime.Value.TimeOfDay,
+      .StopDateTime = DateTimePicker_StopDate.Value.Date + DateTimePicker_StopTime.Value.TimeOfDay,
+      .SerialNumber = cb_SerialNumber.Checked,
+      .CurrentSerialNumber = 1,
+      .DupeCallBand = rb_DupeCallBand.Checked}
+    Dim index As Integer = ClsGlobal.ContestItems.FindIndex(Function(x) x.ContestName = c.ContestName)
+    If index >= 0 Then
+      ' The serial number reached so far stays with the contest.
+      c.CurrentSerialNumber = ClsGlobal.ContestItems(index).CurrentSerialNumber
+      ClsGlobal.ContestItems(index) = c
+    Else
+      ClsGlobal.ContestItems.Add(c)
+      index = ClsGlobal.ContestItems.Count - 1
+    End If
+    ClsGlobal.mySettings.CurrentContest = index
+    ClsGlobal.WriteContestItems()
   End Sub
 
   ''' <summary>
