@@ -247,11 +247,14 @@ Public Class LogbookTests
                     OnDialog(Of dbTable)(Sub() f.mnuDatabasesState.PerformClick(),
                                          Sub(d)
                                              CType(d.BindingSource1.Current, DataRowView)("name") = "Edited"
-                                             ' Leaving the row saves it.
+                                             ' Leaving the row saves it; the grid's new row left unedited adds none.
                                              d.BindingSource1.MoveNext()
+                                             d.dgv.CurrentCell = d.dgv.Rows(d.dgv.NewRowIndex).Cells("name")
+                                             d.dgv.CurrentCell = d.dgv.Rows(0).Cells("name")
                                              d.Close()
                                          End Sub)
                     Assert.Equal("Edited", pkdb("select name from state where pkey=" & firstKey.ToString))
+                    Assert.Equal(0L, pkdb("select count(*) from state where name is null"))
                     ClsGlobal.myData.ExecuteNonQuery("update state set name='" & first.ToString & "' where pkey=" & firstKey.ToString, ClsGlobal.PKDB)
                 End Sub)
     End Sub

@@ -25,7 +25,12 @@ Partial Public Class dbTable
     ''' Writes the changed rows of the filled table back to the database.
     ''' </summary>
     Private Sub SaveChanges()
-        If ds IsNot Nothing AndAlso da IsNot Nothing AndAlso ds.HasChanges Then
+        If ds Is Nothing Then Exit Sub
+        ' Mono's grid keeps the new row it is left without input; a row with nothing in it is dropped.
+        For Each r As DataRow In ds.Tables(0).Select("", "", DataViewRowState.Added)
+            If r.ItemArray.All(Function(v) IsDBNull(v)) Then r.Delete()
+        Next
+        If da IsNot Nothing AndAlso ds.HasChanges Then
             da.Update(ds, ds.Tables(0).TableName)
         End If
     End Sub
