@@ -150,7 +150,7 @@ Public Class Logtable
     ''' between rows saves without pressing Update.
     ''' </summary>
     Private Sub BindingSource1_CurrentChanged(sender As Object, e As EventArgs) Handles BindingSource1.CurrentChanged
-        ' Mono's grid keeps the new row it is left without input; a row with no call is dropped.
+        ' Mono's grid keeps a new row that is left without input; a row with no call is dropped.
         For Each r As DataRow In ds.Tables(mySettings.Logname).Select("Callsign IS NULL", "", DataViewRowState.Added)
             r.Delete()
         Next

@@ -26,7 +26,7 @@ Partial Public Class dbTable
     ''' </summary>
     Private Sub SaveChanges()
         If ds Is Nothing Then Exit Sub
-        ' Mono's grid keeps the new row it is left without input; a row with nothing in it is dropped.
+        ' Mono's grid keeps a new row that is left without input; a row with nothing in it is dropped.
         For Each r As DataRow In ds.Tables(0).Select("", "", DataViewRowState.Added)
             If r.ItemArray.All(Function(v) IsDBNull(v)) Then r.Delete()
         Next
