@@ -139,6 +139,8 @@ Public Class Logtable
         ' The adapter reopens a closed connection for each Update, so the connection can stay
         ' closed between saves.
         cn.Close()
+        ' A refresh lists the columns anew.
+        cboFilter.Items.Clear()
         For c = 0 To dgv.Columns.Count - 1
             cboFilter.Items.Add(dgv.Columns(c).Name)
         Next
