@@ -191,7 +191,7 @@ Class ClsGlobal
 
         If IO.File.Exists(UserDataFolder & "pske_country_update") Then
             currupdate = IO.File.ReadAllText(UserDataFolder & "pske_country_update") 'convert to integer for compare
-            avialableupdate = GetWebFile("https://country-data.example/pskexpress/pske_country_update.version")
+            avialableupdate = GetWebFile(mySettings.CountryUpdateVersionURL)
             lastcountryupdate = Convert.ToInt32(currupdate)
 
             If Convert.ToInt32(avialableupdate) > lastcountryupdate Then dbupdate = True
@@ -201,7 +201,7 @@ Class ClsGlobal
         If dbupdate Then
             Dim qres = MessageBox.Show("An updated country file is available.  Would you like to update it?", "Country Table Update", MessageBoxButtons.YesNo)
             If qres = DialogResult.Yes Then
-                GetWebFile("https://www.country-data.example/pskexpress/pske_country_update.txt", UserDataFolder & "pske_country_update.sql")
+                GetWebFile(mySettings.CountryUpdateURL, UserDataFolder & "pske_country_update.sql")
                 updatesql = IO.File.ReadAllText(UserDataFolder & "pske_country_update.sql")
                 ClsGlobal.myData.ExecuteNonQuery(updatesql, ClsGlobal.PKDB)
                 currupdate = updatesql.Split(ControlChars.CrLf)(0).Split(":")(1)
@@ -879,7 +879,7 @@ Class ClsGlobal
         s = s.Replace("/", "%2F")
         s = s.Replace("#", "%23")
         s = s.Replace(",", "%2C")
-        Dim retstring As String = "http://www.eqsl.cc/qslcard/importADIF.cfm?ADIFData=Test%20upload%20" & s
+        Dim retstring As String = mySettings.EQSLURL & "?ADIFData=Test%20upload%20" & s
 
         Return retstring
     End Function

@@ -103,7 +103,7 @@ Partial Class Config
     Public AutoSolar As Boolean
     Public SwapPanels As Boolean
     Public DistType As Integer
-    Public SolarURL As String
+    Public SolarURL As String = "https://www.hamqsl.com/solarxml.php"
 
     Public Callsign As String
     Public County As String

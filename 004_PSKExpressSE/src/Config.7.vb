@@ -58,6 +58,16 @@ Partial Friend Class Config
     ''' </summary>
     Public HelpURL As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "help.html")
     Public VersionURL As String = "https://country-data.example/pskexpress/pskexpress.version"
+    ''' <summary>
+    ''' The call-book services (clsQRZXML, clsHamQTH), eQSL's ADIF upload (FlushADIFSymbols adds the
+    ''' query), the country-table update's version and SQL script (CheckCountryUpdate); SolarURL,
+    ''' the solar data, is in the general settings.
+    ''' </summary>
+    Public QRZXMLURL As String = "https://xmldata.qrz.com/xml/current/"
+    Public HamQTHURL As String = "https://www.hamqth.com/xml.php"
+    Public EQSLURL As String = "http://www.eqsl.cc/qslcard/importADIF.cfm"
+    Public CountryUpdateVersionURL As String = "https://country-data.example/pskexpress/pske_country_update.version"
+    Public CountryUpdateURL As String = "https://www.country-data.example/pskexpress/pske_country_update.txt"
 #End Region
 
 #Region "Window positions"

@@ -58,7 +58,7 @@ Public Class FloatLog
     ''' </summary>
     Private Sub RbUS_Click(sender As Object, e As EventArgs) Handles rbUS.CheckedChanged, rbdx.CheckedChanged
         If rbUS.Checked = True Then
-            cboCountry.SelectedItem = "UNITED STATES"
+            cboCountry.SelectedItem = "United States"
             cboCountry.Enabled = False
             cboState.Enabled = True
             cboCounty.Enabled = True
@@ -189,6 +189,11 @@ Public Class FloatLog
     ''' </summary>
     Public Sub LookupEventHandler(res As tfccrec) Handles OLookup.ThreadComplete
         Try
+            ' A call the look-up did not find leaves the fields as they are.
+            If res.callsign = "" Then
+                LastLookupResults = "No record found for " & edcall.Text
+                Exit Sub
+            End If
             Dim tempstr As String = ""
             tempstr &= res.callsign & vbNewLine
             tempstr &= res.entityname & vbNewLine
@@ -234,7 +239,7 @@ Public Class FloatLog
                 Dim deg As String = CInt(MaidenheadLocator.Azimuth(ClsGlobal.mySettings.Grid, res.grid)).ToString()
                 lblGeo.Invoke(New SetControlLabelInvoker(AddressOf SetlabelText), lblGeo, km & " KM @ " & deg & " Degrees")
 
-                lblGeo.Left = 650 - lblGeo.Width
+                lblGeo.Invoke(Sub() lblGeo.Left = btnClear.Left - lblGeo.Width)
             End If
 
             Dim csign As String = edcall.Text
@@ -305,7 +310,7 @@ Public Class FloatLog
         Dim km As String = CInt(MaidenheadLocator.Distance(ClsGlobal.mySettings.Grid, edgrid.Text)).ToString()
         Dim deg As String = CInt(MaidenheadLocator.Azimuth(ClsGlobal.mySettings.Grid, edgrid.Text)).ToString()
         lblGeo.Text = km & " KM @ " & deg & " Degrees"
-        lblGeo.Left = 650 - lblGeo.Width
+        lblGeo.Left = btnClear.Left - lblGeo.Width
     End Sub
 
     Private Sub RealTimeEQSL()

@@ -10,6 +10,8 @@ Public Class LookpConfig
         ClsGlobal.SetDefaultCulture(New CultureInfo("en-US"))
 
         InitializeComponent()
+        ' Mono sizes these auto-sized, docked group boxes far too tall, which pushes Accept off the form.
+        GroupBox1.AutoSize = False : gbBuck.AutoSize = False : gbQRZ.AutoSize = False
 
         ' Only enabled when the FCC database file exists. Load can still check it from a saved
         ' setting.

@@ -11,7 +11,7 @@ Imports System.IO
 Public Class clsHamQTH
     Implements IDisposable
 
-    Dim dburl As String = "https://www.hamqth.com/xml.php"
+    Dim dburl As String = ClsGlobal.mySettings.HamQTHURL
     Dim QTHData As New DataSet("QData")
     Dim wc As WebClient
     Dim strm As Stream

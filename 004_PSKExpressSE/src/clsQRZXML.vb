@@ -10,7 +10,7 @@ Imports System.Math
 Public Class clsQRZXML
     Implements IDisposable
 
-    Dim dburl As String = "https://xmldata.qrz.com/xml/current/"
+    Dim dburl As String = ClsGlobal.mySettings.QRZXMLURL
     Dim QRZData As DataSet
     Dim wc As WebClient
 
@@ -41,7 +41,9 @@ Public Class clsQRZXML
             wc.UseDefaultCredentials = True
             ' This service separates query parameters with ';', as built in doLogin and
             ' getCallsign.
-            QRZData.ReadXml(wc.OpenRead(url), System.Data.XmlReadMode.InferSchema)
+            Using strm As IO.Stream = wc.OpenRead(url)
+                QRZData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
+            End Using
             If Not QRZData.Tables.Contains("QRZDatabase") Then
                 MessageBox.Show("Error: failed to receive QRZDatabase object", "XML Server Error")
                 Exit Sub

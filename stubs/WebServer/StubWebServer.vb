@@ -14,7 +14,7 @@ Public Class StubWebServer
     Private ReadOnly mUsers As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly mCalls As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase)
     Private mVersion As String = ""
-    Private mSolar() As String = {"solar", "", "", "", ""}
+    Private mSolar() As String = {"solar", "", "", "", "", ""}
     Private ReadOnly mQrzKeys As New HashSet(Of String)
     Private ReadOnly mHamQthIds As New HashSet(Of String)
     Private ReadOnly mEqslLog As New HashSet(Of String)
@@ -61,6 +61,7 @@ Public Class StubWebServer
             Try
                 Dim url() As String = ctx.Request.RawUrl.Split({"?"c}, 2)
                 body = Answer(url(0).ToLowerInvariant(), If(url.Length > 1, url(1), ""), status)
+                Console.WriteLine(WebUtility.UrlDecode(ctx.Request.RawUrl) & " -> " & status)
             Catch ex As Exception
                 status = 500
                 body = ex.Message
@@ -91,7 +92,7 @@ Public Class StubWebServer
                 Return CountryScript()
             Case "/solarxml.php"
                 Return Doc(<solar><solardata><updated><%= mSolar(1) %></updated><solarflux><%= mSolar(2) %></solarflux>
-                               <aindex><%= mSolar(3) %></aindex><kindex><%= mSolar(4) %></kindex></solardata></solar>, "")
+                               <aindex><%= mSolar(3) %></aindex><kindex><%= mSolar(4) %></kindex><sunspots><%= mSolar(5) %></sunspots></solardata></solar>, "")
         End Select
         status = 404
         Return "Not found: " & path
