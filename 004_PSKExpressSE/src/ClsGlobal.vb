@@ -1340,6 +1340,7 @@ Class ClsGlobal
                 sr = New System.IO.StreamReader(hwrp.GetResponseStream)
                 s = sr.ReadToEnd()
             End If
+            hwrp.Close()
         Catch wbEx As Exception
             MessageBox.Show(wbEx.Message & ControlChars.CrLf & wbEx.StackTrace)
             s = ""
@@ -1386,6 +1387,7 @@ Class ClsGlobal
             Dim stream As Stream = client.OpenRead(url)
             Dim reader As StreamReader = New StreamReader(stream)
             Dim content As String = reader.ReadToEnd
+            reader.Close()
             If content.Contains("0 out of") And Not content.ToUpper.Contains("DUPLICATE") Then
                 MessageBox.Show("An error has occured sending data to the EQSL server" & ControlChars.CrLf & _
                                 "The server returned the follow message" & ControlChars.CrLf & _

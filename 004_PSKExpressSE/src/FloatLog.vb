@@ -344,9 +344,10 @@ Public Class FloatLog
         ' The whole ADIF text is passed as the address to open.
         Dim data As Stream = client.OpenRead(tempstr)
         Dim reply As String = New StreamReader(data).ReadToEnd()
+        data.Close()
 
         ' Success is judged only by this text in the reply, since exactly one record is sent.
-        If Not reply.Contains("1 records added") Then
+        If Not reply.Contains("1 out of 1 records added") Then
             str = "An error has occured sending data to the EQSL server" & vbNewLine
             str &= "The server returned the follow message" & vbNewLine
             str &= reply
