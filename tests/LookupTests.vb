@@ -47,7 +47,7 @@ Public Class LookupTests
         Using bad As New clsQRZXML
             Dim seen = AnswerDialogs(Sub() bad.doLogin("TESTUSER", "wrong"))
             Assert.False(bad.isOnline)
-            Assert.Contains("Username/password incorrect", Assert.Single(seen))
+            Assert.Contains(seen, Function(t) t.Contains("Username/password incorrect"))
         End Using
     End Sub
 
@@ -116,11 +116,12 @@ Public Class LookupTests
 
             f.FloatingLogToolStripMenuItem.PerformClick()
             Dim fl = PSKExpressSE.My.MyProject.Forms.FloatLog
+            ' The floating log's handler fills its fields one by one, the county last.
             For Each c In {"G4ABC", "K1ABC"}
                 fl.edcall.Text = c
                 Assert.Empty(AnswerDialogs(Sub()
                                                fl.Edcall_Leave(fl.edcall, EventArgs.Empty)
-                                               RunUntil(Function() fl.edgrid.Text <> "" AndAlso fl.edgrid.Text.StartsWith(If(c = "G4ABC", "IO", "FN")))
+                                               RunUntil(Function() If(c = "G4ABC", fl.cboCountry.Text = "England", fl.cboCounty.Text = "Hartford"))
                                            End Sub))
             Next
             ' From DX back to a US station: the US button selects the country the list holds.

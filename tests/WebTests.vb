@@ -19,7 +19,6 @@ Friend Module WebStandIn
             mServer = New WebServer.StubWebServer(port)
             mServer.Start()
         End If
-        If Not File.Exists(ClsGlobal.PKDB) Then ClsGlobal.myData.ExecuteNonQuery(File.ReadAllText(ClsGlobal.PKDBTMP), ClsGlobal.PKDB)
         Dim s As Config = ClsGlobal.mySettings, web As String = mServer.BaseAddress
         s.QRZXMLURL = web & "xml/current/"
         s.HamQTHURL = web & "xml.php"
@@ -111,6 +110,11 @@ Public Class WebTests
         PointSettings()
         Dim stamp As String = ClsGlobal.UserDataFolder & "pske_country_update"
         If File.Exists(stamp) Then File.Delete(stamp)
+        ' The program's start builds the country table.
+        Using f As New Form1
+            f.Show()
+            f.Close()
+        End Using
         Dim seen = AnswerDialogs(AddressOf ClsGlobal.CheckCountryUpdate, DialogResult.Yes)
         Assert.Equal(2, seen.Count)
         Assert.Contains("Update is complete", seen(1))
