@@ -2,6 +2,8 @@ Imports System.IO
 Imports PSKExpressSE
 Imports Xunit
 
+' Builds the data tables as the main window's load does, so it does not run beside the Form1 tests.
+<Collection("WinForms")>
 Public Class DataTests
     Public Sub New()
         ProgramSetup.Start()
