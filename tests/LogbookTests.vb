@@ -198,6 +198,25 @@ Public Class LogbookTests
     End Sub
 
     <Fact>
+    Public Sub LogbookSendsTheRightClickedQsoToEqsl()
+        WithLog(Sub(f)
+                    PointSettings()
+                    AddQso("K2EQS", "20M", "PSK31", "United States", "NY")
+                    f.LogbookToolStripMenuItem.PerformClick()
+                    Dim t = Application.OpenForms.OfType(Of Logtable).Single
+                    Try
+                        Dim cell = t.dgv.GetCellDisplayRectangle(1, 0, False)
+                        MouseClick(t.dgv, MouseButtons.Right, cell.X + 5, cell.Y + 5)
+                        t.ContextMenuStrip1.Close()
+                        Dim seen = AnswerDialogs(Sub() t.SendToEQSLToolStripMenuItem.PerformClick())
+                        Assert.Contains("The QSO with K2EQS was sent to EQSL", Assert.Single(seen))
+                    Finally
+                        AnswerDialogs(Sub() t.Close(), DialogResult.Cancel)
+                    End Try
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AwardsFindTheQsoOfAStateAndOfACountry()
         WithLog(Sub(f)
                     AddQso("W1AW", "40M", "RTTY", "United States", "CT", tenten:="1234")
