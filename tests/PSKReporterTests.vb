@@ -1,6 +1,8 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
+Imports System.Windows.Forms
+Imports PSKExpressSE
 Imports PSKReporterNET
 Imports Xunit
 
@@ -12,7 +14,7 @@ Public Class PSKReporterTests
     End Function
 
     ' Decodes each data record of an IPFIX message by the templates it carries: field id to value.
-    Private Shared Function Decode(ByVal m() As Byte) As Dictionary(Of Integer, Dictionary(Of Integer, Object))
+    Friend Shared Function Decode(ByVal m() As Byte) As Dictionary(Of Integer, Dictionary(Of Integer, Object))
         Dim u16 = Function(p As Integer) m(p) * 256 + m(p + 1)
         Assert.Equal(10, u16(0))
         Assert.Equal(m.Length, u16(2))
@@ -77,5 +79,41 @@ Public Class PSKReporterTests
         Dim reporter As New clsPSKReporter(Local())
         Assert.False(reporter.Initilized("no-such-host.invalid", 4739))
         Assert.False(reporter.isActive)
+    End Sub
+End Class
+
+<Collection("WinForms")>
+Public Class PSKReporterProgramTests
+    ' Reporting from the RX pane's popup: the reporter the settings start sends the picked call, the
+    ' radio's frequency plus the channel's tone and the mode, and the status light comes on.
+    <Fact>
+    Public Sub RxPopupReportsThePickedCall()
+        ProgramSetup.Start()
+        Dim s = ClsGlobal.mySettings
+        Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            listener.Client.ReceiveTimeout = 5000
+            s.Reporter_Enable = True
+            s.Reporter_Hostname = "127.0.0.1"
+            s.Reporter_Port = CType(listener.Client.LocalEndPoint, IPEndPoint).Port
+            s.Reporter_Callsign = "N0CALL"
+            Try
+                Using f As New Form1
+                    AnswerDialogs(Sub() f.Show())
+                    AnswerDialogs(Sub() f.PSKReporterToolStripMenuItem.PerformClick())
+                    Assert.True(f.PSKReproter.isActive, f.PSKReproter.LastStatus())
+                    Assert.True(f.lblReporterStatus.Enabled)
+                    f.mnuSelectedText.Text = "w2xyz"
+                    f.PSKReporterToolStripMenuItem1.PerformClick()
+                    Dim from As New IPEndPoint(IPAddress.Any, 0)
+                    Dim sender = PSKReporterTests.Decode(listener.Receive(from))(&H9993)
+                    Assert.Equal("W2XYZ", sender(1))
+                    Assert.Equal(CLng(f.mm.wRxCarrier(0)), sender(5))
+                    Assert.Equal("PSK31", sender(10))
+                    f.Close()
+                End Using
+            Finally
+                s.Reporter_Enable = False
+            End Try
+        End Using
     End Sub
 End Class

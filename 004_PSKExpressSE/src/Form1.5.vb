@@ -40,6 +40,7 @@ Partial Public Class Form1
         ' Invoke blocks the caller until it finishes.
         Me.Invoke(Sub() UpdateBandModeFreq(band, Mode, contestMode, Freq))
     End Sub
+    Private mBandFromLogger As Boolean
     Private Sub UpdateBandModeFreq(ByVal band As String, ByVal Mode As String, ByVal contestMode As String, ByVal Freq As String)
         If Not FENVIDEXLog.IsRigResponse Then Exit Sub
         ' The first report from the logger while local rig control is off shows the radio bar and
@@ -55,8 +56,11 @@ Partial Public Class Form1
             mmw.dwFreqHz = rigfreq
             mmv.dwFreqHz = rigfreq
         End If
-        ' The logger's band "20" must match the combo item "20M".
+        ' The logger's band "20" must match the combo item "20M". The change is not sent back,
+        ' which would put this program's mode over the logger's.
+        mBandFromLogger = True
         cboBand.SelectedItem = band & "M"
+        mBandFromLogger = False
         lblContestFreq.Text = Freq
         lblContestMode.Text = Mode
 

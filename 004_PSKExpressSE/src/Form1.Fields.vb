@@ -134,10 +134,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Tells the logger the band and mode when it follows this program's band and mode.
+    ''' Tells the logger the band and mode when it follows this program's band and mode, once the
+    ''' link is up: a send before that fails and takes the link down.
     ''' </summary>
     Private Sub UpdateLoggerBandMode()
-        If FENVIDEXLog Is Nothing OrElse Not FENVIDEXEnable OrElse Not FENVIDEXLog.UpdateBandMode Then Exit Sub
+        If FENVIDEXLog Is Nothing OrElse mBandFromLogger OrElse Not FENVIDEXStatus OrElse Not FENVIDEXLog.UpdateBandMode Then Exit Sub
         If cboBand.SelectedItem Is Nothing Then Exit Sub
         FENVIDEXLog.UpdateBM(ClsGlobal.StripCharacters(CStr(cboBand.SelectedItem)), FormatMode(cboMode.SelectedItem, cboSpeed.SelectedItem))
     End Sub
@@ -200,15 +201,15 @@ Partial Public Class Form1
 
 #Region "QSO fields"
     ''' <summary>
-    ''' With the logger on, a field goes to it; fields the logger has no box for (VP, EPC, 070,
+    ''' With the logger linked, a field goes to it; fields the logger has no box for (VP, EPC, 070,
     ''' 30MDG, DMC) go to the Other field its settings assign.
     ''' </summary>
     Private Sub SendToLogger(ByVal field As LogBridge.LogClient.EnuFields, ByVal value As String)
-        If FENVIDEXLog IsNot Nothing AndAlso FENVIDEXEnable Then FENVIDEXLog.UpdateLogField(field, value)
+        If FENVIDEXLog IsNot Nothing AndAlso FENVIDEXStatus Then FENVIDEXLog.UpdateLogField(field, value)
     End Sub
 
     Private Sub SendOtherToLogger(ByVal award As String, ByVal value As String)
-        If FENVIDEXLog Is Nothing OrElse Not FENVIDEXEnable Then Exit Sub
+        If FENVIDEXLog Is Nothing OrElse Not FENVIDEXStatus Then Exit Sub
         Dim field As String = FENVIDEXLog.FetchOtherFields(award)
         If field <> "" Then FENVIDEXLog.UpdateOtherField(field, value)
     End Sub
@@ -219,7 +220,7 @@ Partial Public Class Form1
     ''' </summary>
     Private ReadOnly Property LiveSend As Boolean
         Get
-            Return FENVIDEXLog IsNot Nothing AndAlso FENVIDEXEnable AndAlso FENVIDEXLog.SendMode
+            Return FENVIDEXLog IsNot Nothing AndAlso FENVIDEXStatus AndAlso FENVIDEXLog.SendMode
         End Get
     End Property
 

@@ -220,6 +220,8 @@ Partial Public Class Form1
 
     Private Sub FENVIDEXLog_VisibleFields(ByVal fields As List(Of String)) Handles FENVIDEXLog.VisibleFields
         FENVIDEXVisibleFields = fields
+        ' They can come after the link is up: the serial number shows if the logger's form has one.
+        BeginInvoke(Sub() If FENVIDEXStatus Then SerialNumber = FENVIDEXLog.HasSerialNumber)
     End Sub
 
     Private Sub MnuPopulateFields_Click(sender As Object, e As EventArgs) Handles mnuPopulateFields.Click
@@ -241,11 +243,17 @@ Partial Public Class Form1
                     End Sub)
     End Sub
 
+    ' The logger's operator info also comes on each connect; it is shown only when asked for.
+    Private mOpInfoAsked As Boolean
+
     Private Sub ShowOpInfoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowOpInfoToolStripMenuItem.Click
+        mOpInfoAsked = True
         FENVIDEXLog.GetOperatorInfo()
     End Sub
 
     Private Sub FENVIDEXLog_OperatorInfo(ByVal op As LogBridge.LogClient.StruOpInfo) Handles FENVIDEXLog.OperatorInfo
+        If Not mOpInfoAsked Then Exit Sub
+        mOpInfoAsked = False
         BeginInvoke(Sub() MessageBox.Show(Me, op.Callsign & "  " & op.Name & vbCrLf & op.State & " " & op.Section & " " & op.opClass & vbCrLf &
                                               op.Country & "  CQ " & op.CQZ & "  ITU " & op.ITUZ, "Operator"))
     End Sub
@@ -298,8 +306,9 @@ Partial Public Class Form1
         ClsGlobal.PopulateReporterLocalInfo()
         PSKReproter = New clsPSKReporter(ClsGlobal.LocalReportInfo)
         If ClsGlobal.mySettings.Reporter_Enable Then
-            PSKReproter.Initilized(ClsGlobal.mySettings.Reporter_Hostname, ClsGlobal.mySettings.Reporter_Port)
-            lblReporterStatus.Text = PSKReproter.LastStatus()
+            If Not PSKReproter.Initilized(ClsGlobal.mySettings.Reporter_Hostname, ClsGlobal.mySettings.Reporter_Port) Then
+                MessageBox.Show(Me, PSKReproter.LastStatus(), "PSK Reporter")
+            End If
         End If
     End Sub
 
@@ -319,13 +328,19 @@ Partial Public Class Form1
         If callsign.Trim = "" OrElse Not PSKReproter.isActive Then Exit Sub
         Dim freq As Long = CLng(rigfreq) + mm.wRxCarrier(0)
         PSKReproter.SendReport(callsign.Trim.ToUpper, freq, FormatMode(cboMode.SelectedItem, cboSpeed.SelectedItem), DateTime.UtcNow)
-        lblReporterStatus.Text = PSKReproter.LastStatus()
+        ToolTip1.SetToolTip(lblReporterStatus, PSKReproter.LastStatus())
     End Sub
 
+    ''' <summary>
+    ''' The status label is the reporter's light: enabled while it reports, greyed when not; its
+    ''' tip holds the last status.
+    ''' </summary>
     Private Sub PSKReproter_Active(ByVal active As Boolean) Handles PSKReproter.Active
         Dim show = Sub()
-                       lblReporterStatus.Text = If(active, "Reporter active", "Reporter off")
-                       lblReporterStatus.ForeColor = If(active, Color.Green, Color.Red)
+                       lblReporterStatus.Enabled = active
+                       lblReporterStatus.Text = "PSKR"
+                       lblReporterStatus.ForeColor = Color.Green
+                       ToolTip1.SetToolTip(lblReporterStatus, PSKReproter.LastStatus())
                    End Sub
         If InvokeRequired Then BeginInvoke(show) Else show()
     End Sub

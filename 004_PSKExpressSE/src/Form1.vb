@@ -427,6 +427,8 @@ Partial Public Class Form1
         End Get
         Set(ByVal Value As Boolean)
             fFENVIDEXStatus = Value
+            ' A link the logger dropped is no longer enabled.
+            tsEnableFENVIDEX.Checked = FENVIDEXEnable
             If fFENVIDEXStatus Then
                 ' Going through SerialNumber fetches the next serial number when the contest uses
                 ' them.

@@ -854,6 +854,7 @@ Namespace LogBridge
       If ShowDebug And Not DebugOutput Is Nothing Then
         DebugOutput.PostDebug(System.DateTime.Now.ToString("HH:mm:ss.ffff") & " -- Connecting to:" & Host & " on port: " & Port.ToString)
       End If
+      mReceived = ""
       Client.Connect(Host, Port)
     End Sub
 
@@ -940,7 +941,7 @@ Namespace LogBridge
     ''' is raised away from the receiving thread. Handlers that touch Windows Forms controls must
     ''' marshal to the UI thread. Instructions not listed are ignored.
     ''' </summary>
-    Private Sub Client_onDataArrival(ByVal _sData As String, ByVal iTotalBytes As Integer, ByVal sNow As String) Handles Client.OnDataArrival
+    Private Sub Client_onDataArrival(ByVal _sData As String, ByVal iTotalBytes As Integer, ByVal sNow As String)
       Dim sData As String = _sData.Replace(Chr(0), "").Trim
       Dim inner As String = GetCurrentInstruction(sData)
 
@@ -1000,6 +1001,33 @@ Namespace LogBridge
           Dim t As New Thread(AddressOf ParseQTC)
           t.Start(sData)
       End Select
+    End Sub
+
+    Private mReceived As String = ""
+
+    ''' <summary>
+    ''' The socket hands on what has arrived: part of a reply, or several replies at once. Each
+    ''' whole reply goes to Client_onDataArrival by itself, except that a run of the replies that
+    ''' come one record per item (visible fields, all fields, search results) goes as one; an
+    ''' unfinished reply waits for its rest.
+    ''' </summary>
+    Private Sub Client_onData(ByVal sData As String, ByVal iTotalBytes As Integer, ByVal sNow As String) Handles Client.OnDataArrival
+      mReceived &= sData
+      Dim run As String = "", kind As String = ""
+      Dim e As Integer = mReceived.IndexOf("</CMD>", StringComparison.OrdinalIgnoreCase)
+      Do While e >= 0
+        Dim record As String = mReceived.Substring(0, e + 6)
+        mReceived = mReceived.Substring(e + 6)
+        Dim k As String = GetCurrentInstruction(record.Replace(Chr(0), "").Trim)
+        If run <> "" AndAlso (k <> kind OrElse Not {"VISIBLEFIELDSRESPONSE", "ALLFIELDSRESPONSE", "SEARCHRESPONSE"}.Contains(k)) Then
+          Client_onDataArrival(run, run.Length, sNow)
+          run = ""
+        End If
+        run &= record
+        kind = k
+        e = mReceived.IndexOf("</CMD>", StringComparison.OrdinalIgnoreCase)
+      Loop
+      If run <> "" Then Client_onDataArrival(run, run.Length, sNow)
     End Sub
 
     Private Sub ParseCallTabEvent(ByVal sData As String)
@@ -1085,12 +1113,11 @@ Namespace LogBridge
 
       '3
 
+      ' CheckForSN runs before the event, so VisibleFields handlers read HasSerialNumber for these
+      ' fields. If a record throws in the loop, the fields gathered before it are still raised.
+      CheckForSN()
       '4
       RaiseEvent VisibleFields(mVisibleFields)
-      ' CheckForSN runs after the event, so HasSerialNumber still holds the previous result while
-      ' VisibleFields handlers run. If a record throws in the loop, the fields gathered before it
-      ' are still raised.
-      CheckForSN()
     End Sub
 
     ''' <summary>
@@ -1536,6 +1563,8 @@ Namespace LogBridge
       ' Status(False) can arrive on either. Settings.Enabled is cleared without Save, so the file
       ' keeps the previous value until another setter saves.
       Settings.Enabled = False
+      ' With no logger there is nothing to poll.
+      IsRigResponse = False
 
       mCurrentProgram = EnuContestName.None
       mProgramName = ""
