@@ -96,18 +96,21 @@ Public Class PSKReporterProgramTests
             s.Reporter_Hostname = "127.0.0.1"
             s.Reporter_Port = CType(listener.Client.LocalEndPoint, IPEndPoint).Port
             s.Reporter_Callsign = "N0CALL"
+            ClsGlobal.PopulateReporterLocalInfo()
             Try
                 Using f As New Form1
                     AnswerDialogs(Sub() f.Show())
-                    AnswerDialogs(Sub() f.PSKReporterToolStripMenuItem.PerformClick())
-                    Assert.True(f.PSKReproter.isActive, f.PSKReproter.LastStatus())
+                    ' The watchdog finding the network starts the reporter.
+                    AnswerDialogs(Sub() f.NetworkIsAvailable = True)
+                    Assert.True(f.PSKReproter.isActive)
                     Assert.True(f.lblReporterStatus.Enabled)
+                    f.mm.wRxCarrier(0) = 1500
                     f.mnuSelectedText.Text = "w2xyz"
                     f.PSKReporterToolStripMenuItem1.PerformClick()
                     Dim from As New IPEndPoint(IPAddress.Any, 0)
                     Dim sender = PSKReporterTests.Decode(listener.Receive(from))(&H9993)
                     Assert.Equal("W2XYZ", sender(1))
-                    Assert.Equal(CLng(f.mm.wRxCarrier(0)), sender(5))
+                    Assert.Equal(1500L, sender(5))
                     Assert.Equal("PSK31", sender(10))
                     f.Close()
                 End Using
