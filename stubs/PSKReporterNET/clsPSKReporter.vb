@@ -29,6 +29,7 @@ Public Class clsPSKReporter
 
     Private ReadOnly mInfo As LocalInfo
     Private mClient As UdpClient
+    Private mServer As IPEndPoint
     Private mStatus As String = "PSK Reporter not started"
     Private mRecords As UInteger
     Private ReadOnly mDomain As UInteger = CUInt(New Random().Next())
@@ -56,8 +57,9 @@ Public Class clsPSKReporter
             Dim addrs() As IPAddress = Dns.GetHostAddresses(host)
             Dim addr As IPAddress = addrs.FirstOrDefault(Function(a) a.AddressFamily = AddressFamily.InterNetwork)
             If addr Is Nothing Then addr = addrs.First()
+            ' Not connected: a connected socket fails its next send after a datagram was refused.
             mClient = New UdpClient(addr.AddressFamily)
-            mClient.Connect(New IPEndPoint(addr, port))
+            mServer = New IPEndPoint(addr, port)
         Catch ex As Exception
             mClient = Nothing
             mStatus = "PSK Reporter not started: " & host & ": " & ex.Message
@@ -81,7 +83,7 @@ Public Class clsPSKReporter
         If mClient Is Nothing Then Return False
         Dim msg() As Byte = BuildMessage(callsign, frequency, mode, heard)
         Try
-            mClient.Send(msg, msg.Length)
+            mClient.Send(msg, msg.Length, mServer)
         Catch ex As SocketException
             mStatus = "PSK Reporter send failed: " & ex.Message
             Return False
