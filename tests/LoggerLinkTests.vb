@@ -23,36 +23,36 @@ Public Class LoggerLinkTests
             log.Host = ep.Address.ToString
             log.Port = ep.Port
             SocketClientTests.OnSocketThreads(Sub() log.Enabled = True)
-            Assert.True(up.Wait(30000))
+            Assert.True(up.Wait(30000), "step 1")
             ' The logger's name picks the contest; its entry form shows the received serial number.
-            Assert.True(SpinWait.SpinUntil(Function() log.CurrentProgram = LogClient.EnuContestName.NAQPSPRINT AndAlso log.HasSerialNumber, 5000))
+            Assert.True(SpinWait.SpinUntil(Function() log.CurrentProgram = LogClient.EnuContestName.NAQPSPRINT AndAlso log.HasSerialNumber, 5000), "step 2")
 
             log.UpdateLogField(LogClient.EnuFields.Call, "K1ABC")
             log.UpdateLogField(LogClient.EnuFields.SerialNumberSent, "001")
             log.ActionEnter()
-            Assert.True(entered.Wait(5000))
+            Assert.True(entered.Wait(5000), "step 3")
             SyncLock logger
                 Dim qso = Assert.Single(logger.QSOs)
                 Assert.Equal("K1ABC", qso("CALL"))
                 Assert.Equal("001", qso("SERIALNOS"))
             End SyncLock
             log.GetNextSerialNumber()
-            Assert.True(SpinWait.SpinUntil(Function() serial = 2, 5000))
+            Assert.True(SpinWait.SpinUntil(Function() serial = 2, 5000), "step 4")
 
             ' The program's band, mode and frequency go to the logger and come back in its reply.
             log.UpdateBM("40", "RTTY")
             log.UpdateFrequency("7.08000")
             log.ReadRig()
-            Assert.True(SpinWait.SpinUntil(Function() log.GetBand = "40" AndAlso log.GetMode = "RTTY" AndAlso log.GetFrequency = "7.08000", 5000))
+            Assert.True(SpinWait.SpinUntil(Function() log.GetBand = "40" AndAlso log.GetMode = "RTTY" AndAlso log.GetFrequency = "7.08000", 5000), "step 5")
             ' A change on the logger's side reaches the program through its poll of the rig.
             Using other As New TcpClient(ep.Address.ToString, ep.Port)
                 Dim cmd = Encoding.UTF8.GetBytes("<CMD><CHANGEFREQ><VALUE>14.07000</VALUE></CMD>" & vbCrLf)
                 other.GetStream().Write(cmd, 0, cmd.Length)
-                Assert.True(SpinWait.SpinUntil(Function() log.GetBand = "20" AndAlso log.GetFrequency = "14.07000", 5000))
+                Assert.True(SpinWait.SpinUntil(Function() log.GetBand = "20" AndAlso log.GetFrequency = "14.07000", 5000), "step 6")
             End Using
 
             log.Enabled = False
-            Assert.True(down.Wait(5000))
+            Assert.True(down.Wait(5000), "step 7")
         Finally
             log.Enabled = False
             logger.Stop()
@@ -100,7 +100,9 @@ Public Class LoggerLinkTests
             log.Host = ep.Address.ToString
             log.Port = ep.Port
             SocketClientTests.OnSocketThreads(Sub() log.Enabled = True)
-            Using server = listener.AcceptTcpClient(), stream = server.GetStream()
+            Dim accept = listener.AcceptTcpClientAsync()
+            Assert.True(accept.Wait(5000))
+            Using server = accept.Result, stream = server.GetStream()
                 For Each piece In {"<CMD><NEXTSERIALNUMBERRESPONSE><VALUE>7</VALUE></CMD>" & vbCrLf & "<CMD><DXSPOT><CALL>JA1XX</CALL></CMD>" & vbCrLf & "<CMD><DXSPOT><CALL>VK2",
                                    "YY</CALL></CMD>" & vbCrLf & "<CMD><VISIBLEFIELDSRESPONSE><CONTROL>TXTENTRYCALL</CONTROL></CMD>" & vbCrLf &
                                    "<CMD><VISIBLEFIELDSRESPONSE><CONTROL>TXTENTRYSERIALNOR</CONTROL></CMD>" & vbCrLf}
@@ -181,7 +183,9 @@ Public Class LoggerLinkProgramTests
                 End Using
                 RunUntil(Function() False, 1.5)
                 Assert.Equal("RTTY", logger.Mode)
+                ' Disabling disconnects; the window closes once the link has said so.
                 f.FENVIDEXEnable = False
+                Assert.True(RunUntil(Function() Not f.FENVIDEXStatus))
                 f.Close()
             End Using
         Finally
