@@ -188,28 +188,26 @@ Partial Public Class Form1
     ''' The worked/confirmed window for the station in the QSO fields on the current band: DXCC
     ''' awards by its country, WAS by its state, the others by both.
     ''' </summary>
-    Private Sub ShowWorked(ByVal byCountry As Boolean, ByVal byState As Boolean)
-        Dim c As New clsWKD With {
+    Private Sub ShowWorked(ByVal country As String, ByVal state As String)
+        FrmWorked.Execute(New clsWKD With {
             .band = cboBand.Text,
-            .country = If(byCountry OrElse Not byState, cboCountry.Text, "United States"),
-            .state = If(byState, cboState.Text, ""),
+            .country = country,
+            .state = state,
             .table = ClsGlobal.mySettings.Logname,
             .database = ClsGlobal.mySettings.DataBaseName,
-            .da = ClsGlobal.myData}
-        If byCountry AndAlso byState Then c.state = If(cboCountry.Text = "United States", cboState.Text, "")
-        FrmWorked.Execute(c)
+            .da = ClsGlobal.myData})
     End Sub
 
     Private Sub DXCCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DXCCToolStripMenuItem.Click, DXCCToolStripMenuItem1.Click
-        ShowWorked(True, False)
+        ShowWorked(cboCountry.Text, "")
     End Sub
 
     Private Sub WASToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WASToolStripMenuItem.Click, WASToolStripMenuItem1.Click
-        ShowWorked(False, True)
+        ShowWorked("United States", cboState.Text)
     End Sub
 
     Private Sub OtherAwards_Click(sender As Object, e As EventArgs) Handles mnuEPCAward.Click, mnuDMGAwards.Click, mnuDMCAwards.Click, mnuP070Awards.Click, WorkedToolStripMenuItem.Click
-        ShowWorked(True, True)
+        ShowWorked(cboCountry.Text, If(cboCountry.Text = "United States", cboState.Text, ""))
     End Sub
 #End Region
 
