@@ -53,6 +53,11 @@ Public Class SerialDeviceTests
                 f.mnuOptionTX.PerformClick()
                 f.cboMode.SelectedItem = "bpsk"
                 Assert.True(RunUntil(Function() Not keyer.HostOpen))
+                ' With no keyer port, WINKEY falls back to rtty-L, with no window.
+                ClsGlobal.mySettings.WinKeyCOMPort = "None"
+                Assert.Empty(AnswerDialogs(Sub() f.cboMode.SelectedItem = "WINKEY"))
+                Assert.Equal("rtty-L", f.cboMode.SelectedItem)
+                Assert.True(f.WinKeyerToolStripMenuItem.Enabled)
             End Sub)
     End Sub
 

@@ -133,9 +133,6 @@ Partial Public Class Form1
                         WinKey.Dispose()
                         mIsWinKey = False
                     End If
-                    If Not ClsGlobal.mySettings.WinKeyCOMPort.ToUpper.StartsWith("COM") Then
-                        cboMode.SelectedItem = "rtty-L"
-                    End If
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
@@ -147,11 +144,15 @@ Partial Public Class Form1
                     WinKey.DiscardOutBuffer()
                     WinKeyClose()
                     WinKey.Dispose()
+                    WinKey = Nothing
                 End If
                 mnuWinkey.Visible = False
+                If Not ClsGlobal.mySettings.WinKeyCOMPort.ToUpper.StartsWith("COM") Then
+                    cboMode.SelectedItem = "rtty-L"
+                End If
             End If
             ' Keyer settings can be edited only while the keyer is being switched off.
-            WinKeyerToolStripMenuItem.Enabled = Not Value
+            WinKeyerToolStripMenuItem.Enabled = Not mIsWinKey
         End Set
     End Property
 
