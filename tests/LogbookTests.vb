@@ -27,7 +27,7 @@ Public Class LogbookTests
     End Sub
 
     ' Runs action; each modal window it opens is handed to answer, which fills it in and closes it.
-    Private Shared Sub Answer(action As Action, answer As Action(Of Form))
+    Friend Shared Sub Answer(action As Action, answer As Action(Of Form))
         Dim handled As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
@@ -45,7 +45,7 @@ Public Class LogbookTests
 
     ' Answers a Mono file dialog with path (its name box and its Open or Save button), any other
     ' window with result.
-    Private Shared Sub FileOr(f As Form, path As String, Optional result As DialogResult = DialogResult.OK)
+    Friend Shared Sub FileOr(f As Form, path As String, Optional result As DialogResult = DialogResult.OK)
         If f.GetType().Name = "DialogForm" Then
             f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path
             f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
@@ -95,6 +95,10 @@ Public Class LogbookTests
                     Assert.Equal("MIDDLESEX", w1("County"))
                     Assert.Equal(1L, w1("QSLRcvd"))
                     Assert.Equal("2024-04-01", w1("QSLRcvdDate"))
+                    ' A record's NOTES stand for its name when it has no NAME.
+                    IO.File.WriteAllText(file, "<CALL:5>K9XYZ <QSO_DATE:8>20240301 <TIME_ON:4>1230 <NOTES:4>Fred <eor>")
+                    Answer(Sub() f.mnuImportADIF.PerformClick(), Sub(d) FileOr(d, file))
+                    Assert.Equal("FRED", Rows("select Name from Imported where Callsign = 'K9XYZ'").Rows(0)("Name"))
                 End Sub)
     End Sub
 
@@ -118,6 +122,9 @@ Public Class LogbookTests
                             Next
                             Dim seen = AnswerDialogs(Sub() csv.Button2.PerformClick())
                             If file = bad Then Assert.Contains(seen, Function(s) s.Contains("Line 3 has no field name"))
+                            ' Opened again, the window keeps the size it closed with, its buttons inside it.
+                            Assert.True(csv.Button1.Right <= csv.ClientSize.Width, $"{csv.Button1.Right} > {csv.ClientSize.Width}")
+                            csv.Button3.PerformClick()
                         End Using
                     Next
                     Dim dt = Rows("select * from LogBook order by date_time")

@@ -61,7 +61,7 @@ Class ClsGlobal
     End Structure
 
     Public Shared InvaldiCharacters() As String = {" ", "!", "%", "^", "&", "*", "(", ")", "-", "+", "=", "`", "~", "{", "}", "[", "]", "\", "|", ":", ";", "'", "<", ">", ",", ".", "?", "/", " "}
-    Public Shared ADIFTags() As String = {"<QSO_DATE:", "<TIME_ON:", "<CALL:", "<NAME:", "<NOYES:", "<RST_SENT:", "<RST_RCVD:", "<BAND:", "<MODE:", "<STATE:", "<CNTY:", "<GRIDSQUARE:", "<TEN_TEN:", _
+    Public Shared ADIFTags() As String = {"<QSO_DATE:", "<TIME_ON:", "<CALL:", "<NAME:", "<NOTES:", "<RST_SENT:", "<RST_RCVD:", "<BAND:", "<MODE:", "<STATE:", "<CNTY:", "<GRIDSQUARE:", "<TEN_TEN:", _
                                           "<QSL_SENT:", "<QSLSDATE:", "<QSL_RCVD:", "<QSLRDATE:", "<EQSL_QSL_SENT:", "<EQSL_QSLSDATE:", "<EQSL_QSL_RCVD:", "<EQSL_QSLRDATE:", "<LOTW_QSL_SENT:", _
                                           "<LOTW_QSLSDATE:", "<LOTW_QSL_RCVD:", "<LOTW_QSLRDATE:", "<DXCC:", "<COUNTRY:", "<VP:", "<EPC:", "<070:"}
 
@@ -1422,6 +1422,8 @@ Class ClsGlobal
     ''' <param name="frm">form to set</param>
     ''' <remarks></remarks>
     Public Shared Sub ReadFormProperties(ByRef props As Config.FormProps, ByRef frm As Form)
+        ' The window takes its font first: a later font change rescales the restored size again.
+        frm.Font = mySettings.FormFont
         If props.width > 0 And props.top > 0 Then
             frm.Top = props.top
             frm.Left = props.left

@@ -23,8 +23,8 @@ Public Class FloatLog
         edname.Text = ""
         edrstsnt.Text = ""
         edrstrcv.Text = ""
-        cboState.Text = ""
-        cboCounty.Text = ""
+        cboState.SelectedIndex = -1
+        cboCounty.SelectedIndex = -1
         edgrid.Text = ""
         edtenten.Text = ""
         edbvp.Text = ""

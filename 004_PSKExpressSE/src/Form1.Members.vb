@@ -191,8 +191,8 @@ Partial Public Class Form1
         edName.Text = ""
         edRSTS.Text = ""
         edRSTR.Text = ""
-        cboState.Text = ""
-        cboCounty.Text = ""
+        cboState.SelectedIndex = -1
+        cboCounty.SelectedIndex = -1
         edGrid.Text = ""
         edTenTen.Text = ""
         edVP.Text = ""
