@@ -98,10 +98,17 @@ Public Class Form1Tests
                      Assert.Equal({"45.45", "50", "75", "100"}, f.cboSpeed.Items.Cast(Of String))
                      f.cboSpeed.SelectedItem = "75"
                      Assert.Equal(75.0, f.mm.dblSpeed(0))
+                     ' The mode message names the new mode's speed, not the one before it.
+                     f.cboMode.SelectedItem = "mfsk-U"
+                     Assert.Equal("MFSK" & CStr(f.cboSpeed.SelectedItem) & "(USB)", f.mmw.strMsg(1))
                      f.InputGain.Value = 30
                      Assert.Equal(30.0, ClsGlobal.mySettings.InGain)
+                     f.cboCountry.SelectedItem = "United States"
+                     f.cboState.SelectedIndex = 1
+                     f.cboCounty.SelectedIndex = 0
                      f.btnClear.PerformClick()
                      Assert.Equal("", f.edCall.Text)
+                     Assert.Equal("", f.cboState.Text & f.cboCounty.Text)
                  End Sub)
     End Sub
 
@@ -243,6 +250,30 @@ Public Class Form1Tests
                      Assert.False(f.pnlButtonBar1.Visible)
                      f.cboMacroBanks.SelectedIndex = 0
                      Assert.True(f.pnlButtonBar1.Visible)
+                     ' Imported bank names take the place of the list's entries: the last bank shows its macros.
+                     AnswerDialogs(Sub() f.ExportMacrosToolStripMenuItem.PerformClick())
+                     LogbookTests.Answer(Sub() f.ImportMacrosToolStripMenuItem.PerformClick(), Sub(d) LogbookTests.FileOr(d, ClsGlobal.MacroExportFile))
+                     f.cboMacroBanks.SelectedIndex = f.cboMacroBanks.Items.Count - 1
+                     Assert.True(f.pnlButtonBar1.Visible)
+                     Assert.Equal(ClsGlobal.mySettings.MacroDef(0, 90), f.btnMacro0.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FloatingLogTakesTheMainWindowsBandAndClearEmptiesStateAndCounty()
+        WithForm(Sub(f)
+                     For Each band In {"20M", "40M"}
+                         f.cboBand.SelectedItem = band
+                         f.FloatingLogToolStripMenuItem.PerformClick()
+                         Dim fl = PSKExpressSE.My.MyProject.Forms.FloatLog
+                         Assert.Equal(band, fl.cboBand.Text)
+                         fl.rbUS.PerformClick()
+                         fl.cboState.SelectedIndex = 1
+                         fl.cboCounty.SelectedIndex = 0
+                         fl.btnClear.PerformClick()
+                         Assert.Equal("", fl.cboState.Text & fl.cboCounty.Text)
+                         fl.Close()
+                     Next
                  End Sub)
     End Sub
 

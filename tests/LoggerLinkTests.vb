@@ -183,6 +183,12 @@ Public Class LoggerLinkProgramTests
                 End Using
                 RunUntil(Function() False, 1.5)
                 Assert.Equal("RTTY", logger.Mode)
+                ' The rig's frequency reaches the logger in MHz.
+                f.RadioEnable = True
+                f.Button3.PerformClick()
+                Assert.True(RunUntil(Function() f.lblContestFreq.Text.StartsWith("7.0") AndAlso
+                                                   Val(logger.Freq) = Val(f.lblContestFreq.Text)), logger.Freq & " " & f.lblContestFreq.Text)
+                f.RadioEnable = False
                 ' Disabling disconnects; the window closes once the link has said so.
                 f.FENVIDEXEnable = False
                 Assert.True(RunUntil(Function() Not f.FENVIDEXStatus))

@@ -123,7 +123,7 @@ Public Class AutoCQSetup
 
         ' Feed on the available COM Ports
         cboComPort.Items.Clear()
-        cboComPort.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames)
+        cboComPort.Items.AddRange(ClsGlobal.Comports)
         ' "None" goes first, ahead of the real port names, so a stored "None" can still be
         ' selected.
         cboComPort.Items.Insert(0, "None")

@@ -395,7 +395,7 @@ Partial Public Class Form1
         ' after it is shown.
         s = FloatLog
         s.Show()
-        s.cboBand.SelectedIndex = cboBand.SelectedIndex
+        s.cboBand.SelectedIndex = s.cboBand.FindStringExact(CStr(cboBand.SelectedItem))
     End Sub
 
     Private Sub PreviouslyWorkedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviouslyWorkedToolStripMenuItem.Click

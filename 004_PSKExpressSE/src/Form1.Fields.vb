@@ -104,12 +104,12 @@ Partial Public Class Form1
                 speeds = {"7.8125", "15.625", "31.25", "62.5", "125", "250"}
                 saved = ClsGlobal.mySettings.DigitalSpeedMFSK
         End Select
-        If mode <> "CW" Then
-            mm.strMode(0) = If(Array.IndexOf(modelist, mode) >= 0, mode, "rtty-L")
-        End If
         cboSpeed.Items.Clear()
         cboSpeed.Items.AddRange(speeds)
         cboSpeed.SelectedIndex = If(saved >= 0 AndAlso saved < speeds.Length, saved, 0)
+        If mode <> "CW" Then
+            mm.strMode(0) = If(Array.IndexOf(modelist, mode) >= 0, mode, "rtty-L")
+        End If
         UpdateLoggerBandMode()
     End Sub
 
@@ -180,12 +180,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Shows bank n on one macro bar (its ten buttons start at firstButton); the last entry,
-    ''' "Hide Macro Bar", hides the bar.
+    ''' Shows bank n on one macro bar (its ten buttons start at firstButton); the entry
+    ''' "Hide Macro Bar" hides the bar.
     ''' </summary>
     Private Sub SelectMacroBank(ByVal combo As ComboBox, ByVal bar As Panel, ByVal firstButton As Integer)
         If combo.SelectedIndex < 0 OrElse MacroButtons Is Nothing Then Exit Sub
-        If combo.SelectedIndex = combo.Items.Count - 1 Then
+        If CStr(combo.SelectedItem) = "Hide Macro Bar" Then
             bar.Visible = False
             Exit Sub
         End If

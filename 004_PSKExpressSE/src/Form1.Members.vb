@@ -399,7 +399,7 @@ Partial Public Class Form1
         End If
         Dim band As String = ClsGlobal.Freq2Band(freq / 1000000) & "M"
         If cboBand.Items.Contains(band) Then cboBand.SelectedItem = band
-        RigAPIfreq = freq
+        RigAPIfreq = freq / 1000000
     End Sub
 
     Private Sub UpdateMode(ByVal mode As String)
