@@ -232,6 +232,25 @@ Public Class Form1Tests
                  End Sub)
     End Sub
 
+    ' Clicks at 1800 Hz on the waterfall, once the program has drawn it for its modem.
+    Private Shared Sub ClickWaterfallAt1800(f As Form1)
+        Dim view = DirectCast(f.mmw.GetOcx(), Control)
+        f.mm.wRxCarrier(0) = 1000
+        RunUntil(Function() False, 1)
+        MouseClick(view, MouseButtons.Left, view.Width * 1800 \ f.mmw.wWidthFreq)
+    End Sub
+
+    <Fact>
+    Public Sub WaterfallClickTunesTheCarrierAndMeterClickSetsTheSquelch()
+        WithForm(Sub(f)
+                     ClickWaterfallAt1800(f)
+                     Assert.InRange(CInt(f.mm.wRxCarrier(0)), 1790, 1800)
+                     MouseClick(DirectCast(f.mml.GetOcx(), Control), MouseButtons.Left, 2, 2)
+                     Assert.True(ClsGlobal.mySettings.SquelchThreshold > 2000)
+                     Assert.Equal(ClsGlobal.mySettings.SquelchThreshold, CInt(f.mm.wSQLevel(5)))
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub MacroBankShowsItsMacrosAndItsLastEntryHidesTheBar()
         WithForm(Sub(f)

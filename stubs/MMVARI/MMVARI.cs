@@ -4,10 +4,12 @@
 // the sound runs (bActive) it raises OnDrawFFT on a timer with a flat spectrum; and it loops
 // transmission back: the characters handed to SendChar or SendText go out one a tick while it
 // transmits (SetTX) and come back as OnRxChar on channel 0, with OnPTT and OnTxState as the
-// transmit state changes.
+// transmit state changes. Each modem is found by the dwHandle it hands out (FromHandle), as the view
+// and level-meter stand-ins that draw for it find it.
 namespace MMVARIStandIn
 {
     using System;
+    using System.Collections.Concurrent;
     using System.Collections.Generic;
     using System.Linq;
     using System.Runtime.CompilerServices;
@@ -25,6 +27,8 @@ namespace MMVARIStandIn
         private static readonly string[] modes = { "bpsk", "rtty-L", "rtty-U", "mfsk-L", "mfsk-U", "qpsk-L", "qpsk-U", "GMSK" };
 
         private static int handles;
+
+        private static readonly ConcurrentDictionary<int, MMVARI> byHandle = new ConcurrentDictionary<int, MMVARI>();
 
         private readonly IndexedValues values = new IndexedValues();
 
@@ -50,12 +54,22 @@ namespace MMVARIStandIn
         {
             Sinks = new List<object>();
             dwHandle = Interlocked.Increment(ref handles);
+            byHandle[dwHandle] = this;
             bActive = 1;
             timer.Tick += Tick;
             timer.Start();
         }
 
         public IList<object> Sinks { get; private set; }
+
+        /// <summary>
+        /// The modem that handed out dwHandle, or null once it is disposed.
+        /// </summary>
+        public static MMVARI FromHandle(int dwHandle)
+        {
+            MMVARI modem;
+            return byHandle.TryGetValue(dwHandle, out modem) ? modem : null;
+        }
 
         public short wModGain { get; set; }
         public string strPTTPort { get; set; }
@@ -266,6 +280,8 @@ namespace MMVARIStandIn
         {
             timer.Dispose();
             Sinks.Clear();
+            MMVARI gone;
+            byHandle.TryRemove(dwHandle, out gone);
         }
 
         private static NotSupportedException NotHere([CallerMemberName] string member = null)

@@ -1,8 +1,10 @@
 // Stands in for the MMVARI view ActiveX control (MMVARILib.XMMVViewClass: waterfall, spectrum and
 // frequency-error views), which cannot be had here: no COM. It keeps what is set, draws a blank
-// picture on each Draw (there is no sound to show), and a left click reports the audio frequency
-// under the mouse with OnLMouseUp (a right click with OnRMouseUp), the shown band being wWidthFreq
-// Hz wide from the left edge.
+// picture on each Draw (there is no sound to show), and a left click tunes: it moves the receive
+// carrier of channel 0 of the modem it last drew for (the dwHandle handed to Draw, DrawWave,
+// DrawFreqErr or DrawSmallWater) to the audio frequency under the mouse, then reports that
+// frequency with OnLMouseUp (a right click only reports it, with OnRMouseUp), the shown band being
+// wWidthFreq Hz wide from the left edge.
 namespace MMVARIStandIn
 {
     using System.Collections.Generic;
@@ -15,6 +17,11 @@ namespace MMVARIStandIn
     public class XMMVView : Control, _DXMMVView, IEventSource
     {
         private readonly IndexedValues values = new IndexedValues();
+
+        /// <summary>
+        /// The dwHandle of the modem the view last drew for.
+        /// </summary>
+        private int drawnFor;
 
         public XMMVView()
         {
@@ -33,10 +40,10 @@ namespace MMVARIStandIn
         public double RadioFreq { get; set; }
         public short wCursorFreq { get; set; }
 
-        public void Draw(int dwHandle) { Invalidate(); }
-        public void DrawWave(int dwHandle) { Invalidate(); }
-        public void DrawFreqErr(int dwHandle, short nIndex) { Invalidate(); }
-        public void DrawSmallWater(int dwHandle, short nIndex) { Invalidate(); }
+        public void Draw(int dwHandle) { DrawFor(dwHandle); }
+        public void DrawWave(int dwHandle) { DrawFor(dwHandle); }
+        public void DrawFreqErr(int dwHandle, short nIndex) { DrawFor(dwHandle); }
+        public void DrawSmallWater(int dwHandle, short nIndex) { DrawFor(dwHandle); }
         public void ClearWater() { Invalidate(); }
 
         public uint get_ColorWater(short nIndex) { return values.Get<uint>(nIndex); }
@@ -64,9 +71,20 @@ namespace MMVARIStandIn
             base.OnMouseUp(e);
             short wFreq = (short)(e.X * wWidthFreq / System.Math.Max(1, ClientSize.Width));
             if (e.Button == MouseButtons.Left)
+            {
+                MMVARI modem = MMVARI.FromHandle(drawnFor);
+                if (modem != null)
+                    modem.set_wRxCarrier(0, wFreq);
                 this.Fire<_DXMMVViewEvents>(sink => sink.OnLMouseUp(wFreq));
+            }
             else if (e.Button == MouseButtons.Right)
                 this.Fire<_DXMMVViewEvents>(sink => sink.OnRMouseUp(wFreq));
+        }
+
+        private void DrawFor(int dwHandle)
+        {
+            drawnFor = dwHandle;
+            Invalidate();
         }
     }
 }
