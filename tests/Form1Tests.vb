@@ -252,6 +252,22 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub CenterInPassbandWithNoRigLeavesTheFrequencyAndTheClickedTone()
+        WithForm(Sub(f)
+                     f.CenterInPassband = True
+                     Try
+                         Dim before = f.lblContestFreq.Text
+                         ClickWaterfallAt1800(f)
+                         RunUntil(Function() f.lblContestFreq.Text <> before, 1)
+                         Assert.Equal(before, f.lblContestFreq.Text)
+                         Assert.InRange(CInt(f.mm.wRxCarrier(0)), 1790, 1800)
+                     Finally
+                         f.CenterInPassband = False
+                     End Try
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MacroBankShowsItsMacrosAndItsLastEntryHidesTheBar()
         WithForm(Sub(f)
                      ClsGlobal.mySettings.MacroDef(0, 20) = "Bank3 first"

@@ -138,6 +138,9 @@ Partial Public Class Form1
                 ' becomes "14.07030".
                 Dim mynewfreq As String = (newFreq / 1000000).ToString("F5", CultureInfo.CreateSpecificCulture("en-US"))
                 FENVIDEXLog.UpdateFrequency(mynewfreq)
+            Else
+                ' Neither the rig nor the logger moved: the carrier stays on the clicked tone.
+                Exit Sub
             End If
             ' The dial has moved so the clicked signal now sits at the centre tone, so the receive
             ' carrier is parked there to keep decoding it.
