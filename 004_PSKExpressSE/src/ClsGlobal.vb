@@ -108,7 +108,7 @@ Class ClsGlobal
     Public Shared ReadOnly osName As String = GetPlatformString()
 
     Public Shared isDataFileError As Boolean = False ' used to determine if errors are found when reloading thedata files
-    Public Shared fccDataFolder As String = DefaultDrive & "\Users\Public\Documents\FCCLookup"
+    Public Shared fccDataFolder As String = If(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) = "", MyDocumentsFolder, Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments)) & "\FCCLookup"
     Public Shared fccDatabaseName As String = fccDataFolder & "\FCCdata.db"
     Public Shared fccPostalName As String = fccDataFolder & "\postal.db"
     ''' <summary>
