@@ -1,9 +1,10 @@
+Imports System.Data.SQLite
 Imports System.Windows.Forms
 Imports PSKExpressSE
 Imports Xunit
 
 ' Call-sign look-ups: grid locators, the two call-book clients on the stand-in web server, the
-' look-up thread, and the main window and floating log filled from a look-up.
+' look-up thread, the main window and floating log filled from a look-up, and the FCC database.
 <Collection("WinForms")>
 Public Class LookupTests
     ' Runs a call that may show a message box and asserts that none was shown.
@@ -136,6 +137,83 @@ Public Class LookupTests
                                        End Sub))
             Assert.Equal({"John", "FN31nq", "United States"}, {fl.edname.Text, fl.edgrid.Text, fl.cboCountry.Text})
             fl.Close()
+        Finally
+            ClsGlobal.mySettings.LookUpType = LookupType.None
+            f.Close()
+        End Try
+    End Sub
+
+    ' The FCC database made from the stand-in script in a folder of the test's own, then chosen in
+    ' Configuration > Program > Lookup, which offers it once the file is there.
+    Private Shared Function ChooseFcc() As Form1
+        ProgramSetup.Start()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "pske-fcc-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        ClsGlobal.fccDatabaseName = IO.Path.Combine(folder, "FCCdata.db")
+        Using c As New SQLiteConnection("Data Source=" & ClsGlobal.fccDatabaseName), cmd As New SQLiteCommand(IO.File.ReadAllText("fccdata.sql"), c)
+            c.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        ClsGlobal.mySettings.AutoFill = True
+        Dim f = PSKExpressSE.My.MyProject.Forms.Form1
+        f.Show()
+        Dim offered As Boolean
+        OnDialog(Of LookpConfig)(Sub() f.LookupToolStripMenuItem1.PerformClick(),
+                                 Sub(d)
+                                     offered = d.rbFCCLookup.Enabled
+                                     d.rbFCCLookup.Checked = True
+                                     d.btnAccept.PerformClick()
+                                 End Sub)
+        Assert.True(offered)
+        Assert.Equal(LookupType.FCCLookup, CType(ClsGlobal.mySettings.LookUpType, LookupType))
+        Return f
+    End Function
+
+    ' Types the call into the call box and leaves it for the name box.
+    Private Shared Sub LeaveCall(f As Form1, c As String)
+        f.ActiveControl = f.edCall
+        f.edCall.Text = c
+        f.ActiveControl = f.edName
+    End Sub
+
+    <Fact>
+    Public Sub AnActiveCallLeftInTheCallBoxIsFilledFromTheFccDatabase()
+        Dim f = ChooseFcc()
+        Try
+            Assert.Empty(AnswerDialogs(Sub()
+                                           LeaveCall(f, "w1xyz")
+                                           RunUntil(Function() f.edName.Text = "Alice")
+                                       End Sub))
+            Assert.Equal({"Alice", "United States", "CT"}, {f.edName.Text, f.cboCountry.Text, f.cboState.Text})
+            f.LookupToolStripMenuItem.PerformClick()
+            Dim look = Application.OpenForms.OfType(Of frmlook).Last
+            Assert.Contains("12 Main St", look.TextBox1.Text)
+            Assert.Contains("Newington CT  06111", look.TextBox1.Text)
+            look.Close()
+        Finally
+            ClsGlobal.mySettings.LookUpType = LookupType.None
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACallNotActiveOrNotInTheFccDatabaseLeavesTheFields()
+        Dim f = ChooseFcc()
+        Try
+            f.edName.Text = "Pat"
+            f.cboState.SelectedItem = "CT"
+            ' N0OLD's licence has expired; K0ZZZ is not in the file.
+            For Each c In {"N0OLD", "K0ZZZ"}
+                Assert.Empty(AnswerDialogs(Sub()
+                                               LeaveCall(f, c)
+                                               RunUntil(Function() False, 2)
+                                           End Sub))
+                Assert.Equal({c, "Pat", "CT"}, {f.edCall.Text, f.edName.Text, f.cboState.Text})
+                f.LookupToolStripMenuItem.PerformClick()
+                Dim look = Application.OpenForms.OfType(Of frmlook).Last
+                Assert.Equal("No record found for " & c, look.TextBox1.Text)
+                look.Close()
+            Next
         Finally
             ClsGlobal.mySettings.LookUpType = LookupType.None
             f.Close()
