@@ -82,4 +82,35 @@ Public Class RigControlTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PTTByCATFromSoundAndPTTKeysTheRigWhileTransmitting()
+        ProgramSetup.Start()
+        Dim f As PSKExpressSE.Form1 = PSKExpressSE.My.MyProject.Forms.Form1
+        f.Show()
+        Try
+            UiHelpers.OnDialog(Of PSKExpressSE.SoundConfig)(Sub() f.SoundAndPTTToolStripMenuItem.PerformClick(),
+                                                            Sub(d)
+                                                                d.cbSoftwarePTT.Checked = True
+                                                                d.btnOK.PerformClick()
+                                                            End Sub)
+            Assert.Contains("""SoftwarePTT"": true", IO.File.ReadAllText(PSKExpressSE.ClsGlobal.ConfigFileName))
+            f.RadioEnable = True
+            Assert.True(UiHelpers.RunUntil(Function() f.lblRigName.Text = "Stand-in rig 1"))
+            f.txBuffer.Text = "ptt"
+            f.btnTXRX.PerformClick()
+            Assert.True(UiHelpers.RunUntil(Function() f.myrig.TXState))
+            f.btnTXRX.PerformClick()
+            Assert.True(UiHelpers.RunUntil(Function() Not f.myrig.TXState))
+            UiHelpers.OnDialog(Of PSKExpressSE.SoundConfig)(Sub() f.SoundAndPTTToolStripMenuItem.PerformClick(),
+                                                            Sub(d)
+                                                                Assert.True(d.cbSoftwarePTT.Checked)
+                                                                d.btnCancel.PerformClick()
+                                                            End Sub)
+        Finally
+            PSKExpressSE.ClsGlobal.mySettings.SoftwarePTT = False
+            f.RadioEnable = False
+            f.Close()
+        End Try
+    End Sub
 End Class

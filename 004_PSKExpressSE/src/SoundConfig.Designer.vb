@@ -31,6 +31,7 @@ Partial Class SoundConfig
         Me.cboPTTPort = New System.Windows.Forms.ComboBox()
         Me.cbPTTRTS = New System.Windows.Forms.CheckBox()
         Me.cbPTTDTR = New System.Windows.Forms.CheckBox()
+        Me.cbSoftwarePTT = New System.Windows.Forms.CheckBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.cboTFSKPort = New System.Windows.Forms.ComboBox()
         Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
@@ -54,10 +55,10 @@ Partial Class SoundConfig
         Me.TableLayoutPanel1.Controls.Add(Me.cboPTTPort, 1, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.cbPTTRTS, 0, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.cbPTTDTR, 0, 4)
+        Me.TableLayoutPanel1.Controls.Add(Me.cbSoftwarePTT, 1, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.Label4, 0, 5)
         Me.TableLayoutPanel1.Controls.Add(Me.cboTFSKPort, 1, 5)
         Me.TableLayoutPanel1.SetColumnSpan(Me.cbPTTRTS, 2)
-        Me.TableLayoutPanel1.SetColumnSpan(Me.cbPTTDTR, 2)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
@@ -135,6 +136,15 @@ Partial Class SoundConfig
         Me.cbPTTDTR.Text = "PTT on DTR"
         Me.cbPTTDTR.UseVisualStyleBackColor = True
         '
+        'cbSoftwarePTT
+        '
+        Me.cbSoftwarePTT.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.cbSoftwarePTT.AutoSize = True
+        Me.cbSoftwarePTT.Name = "cbSoftwarePTT"
+        Me.cbSoftwarePTT.TabIndex = 5
+        Me.cbSoftwarePTT.Text = "PTT by CAT"
+        Me.cbSoftwarePTT.UseVisualStyleBackColor = True
+        '
         'Label4
         '
         Me.Label4.Anchor = System.Windows.Forms.AnchorStyles.Left
@@ -148,7 +158,7 @@ Partial Class SoundConfig
         Me.cboTFSKPort.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboTFSKPort.FormattingEnabled = True
         Me.cboTFSKPort.Name = "cboTFSKPort"
-        Me.cboTFSKPort.TabIndex = 5
+        Me.cboTFSKPort.TabIndex = 6
         '
         'FlowLayoutPanel1
         '
@@ -210,6 +220,7 @@ Partial Class SoundConfig
     Friend WithEvents cboPTTPort As ComboBox
     Friend WithEvents cbPTTRTS As CheckBox
     Friend WithEvents cbPTTDTR As CheckBox
+    Friend WithEvents cbSoftwarePTT As CheckBox
     Friend WithEvents Label4 As Label
     Friend WithEvents cboTFSKPort As ComboBox
     Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel

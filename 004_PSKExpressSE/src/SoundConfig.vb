@@ -1,5 +1,5 @@
 ''' <summary>
-''' The sound card and PTT settings: input and output devices, the PTT port and lines and the
+''' The sound card and PTT settings: input and output devices, the PTT port and lines, PTT by CAT and the
 ''' TinyFSK port. Written on OK only; the caller saves the settings and applies them to the modem.
 ''' </summary>
 Public Class SoundConfig
@@ -32,6 +32,7 @@ Public Class SoundConfig
         If cboPTTPort.SelectedIndex < 0 Then cboPTTPort.SelectedItem = "None"
         cbPTTRTS.Checked = mySettings.PTTRTS
         cbPTTDTR.Checked = mySettings.PTTDTR
+        cbSoftwarePTT.Checked = mySettings.SoftwarePTT
 
         cboTFSKPort.Items.AddRange(ClsGlobal.Comports)
         cboTFSKPort.Items.Add("None")
@@ -57,6 +58,7 @@ Public Class SoundConfig
         mySettings.PTTPort = CStr(cboPTTPort.SelectedItem)
         mySettings.PTTRTS = cbPTTRTS.Checked
         mySettings.PTTDTR = cbPTTDTR.Checked
+        mySettings.SoftwarePTT = cbSoftwarePTT.Checked
         mySettings.TFSKCOMPort = CStr(cboTFSKPort.SelectedItem)
     End Sub
 
