@@ -106,6 +106,39 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub TheStartChecksForAnUpdateWhenMiscAndOtherSaysSo()
+        PointSettings()
+        Dim start As Func(Of List(Of String)) = Function() AnswerDialogs(Sub()
+                                                                             Using f As New Form1
+                                                                                 f.Show()
+                                                                                 RunUntil(Function() False, 2)
+                                                                                 f.Close()
+                                                                             End Using
+                                                                         End Sub)
+        Try
+            ClsGlobal.mySettings.CheckForupdate = True
+            Assert.Contains("Version 2.1.0.0 is available", Assert.Single(start()))
+            ' A stand-in that publishes this version: up to date, nothing is said.
+            Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+            File.WriteAllText(Path.Combine(folder, "webdata.txt"), "version" & vbTab & GetType(Form1).Assembly.GetName().Version.ToString)
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            Dim same As New WebServer.StubWebServer(CType(l.LocalEndpoint, IPEndPoint).Port, folder)
+            l.Stop()
+            same.Start()
+            Dim published = ClsGlobal.mySettings.VersionURL
+            ClsGlobal.mySettings.VersionURL = same.BaseAddress & "pskexpress/version.txt"
+            Assert.Empty(start())
+            same.Stop()
+            ClsGlobal.mySettings.VersionURL = published
+            ClsGlobal.mySettings.CheckForupdate = False
+            Assert.Empty(start())
+        Finally
+            ClsGlobal.mySettings.CheckForupdate = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheCountryUpdateRunsThePublishedScriptIntoTheCountryTable()
         PointSettings()
         Dim stamp As String = ClsGlobal.UserDataFolder & "pske_country_update"

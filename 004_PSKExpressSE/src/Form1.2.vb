@@ -204,6 +204,8 @@ Partial Public Class Form1
         NotifyIcon1.Icon = Me.Icon
         AfterLoad()
         RestoreSettings()
+        ' Misc and Other's check for update, once the window is up.
+        If ClsGlobal.mySettings.CheckForupdate Then BeginInvoke(Sub() CheckForUpdate(True))
     End Sub
 
     Private Sub SetFonts()

@@ -378,16 +378,21 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Compares the published version ("major.minor.build.revision") with this one.
-    ''' </summary>
     Private Sub CheckForUpdateToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckForUpdateToolStripMenuItem.Click
+        CheckForUpdate(False)
+    End Sub
+
+    ''' <summary>
+    ''' Compares the published version ("major.minor.build.revision") with this one; quiet (the
+    ''' check at the start) says nothing when this one is up to date.
+    ''' </summary>
+    Private Sub CheckForUpdate(quiet As Boolean)
         Dim published As String = ClsGlobal.GetWebFile(ClsGlobal.mySettings.VersionURL).Trim
         If published.Split("."c).Length <> 4 Then Exit Sub
         Dim current As String = My.Application.Info.Version.ToString
         If ClsGlobal.CheckVersion(published.Split("."c), current.Split("."c)) Then
             MessageBox.Show(Me, "Version " & published & " is available; this is " & current & ".", "Check for Update")
-        Else
+        ElseIf Not quiet Then
             MessageBox.Show(Me, "This version (" & current & ") is up to date.", "Check for Update")
         End If
     End Sub
