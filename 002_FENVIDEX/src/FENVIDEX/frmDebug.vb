@@ -23,16 +23,18 @@ Public Class frmDebug
     End Sub
 
     Private Sub frmDebug_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        SaveSetting("FENVIDEXDebug", "Form1", "Width", Me.Width.ToString)
-        SaveSetting("FENVIDEXDebug", "Form1", "Height", Me.Height.ToString)
-        SaveSetting("FENVIDEXDebug", "Form1", "Top", Me.Top.ToString)
-        SaveSetting("FENVIDEXDebug", "Form1", "Left", Me.Left.ToString)
+        Dim b As System.Drawing.Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+        SaveSetting("FENVIDEXDebug", "Form1", "Width", b.Width.ToString)
+        SaveSetting("FENVIDEXDebug", "Form1", "Height", b.Height.ToString)
+        SaveSetting("FENVIDEXDebug", "Form1", "Top", b.Top.ToString)
+        SaveSetting("FENVIDEXDebug", "Form1", "Left", b.Left.ToString)
         ' Raises FormDisposing through the Dispose below.
         Me.Dispose()
     End Sub
 
     Public Overloads Sub Dispose() Implements IDisposable.Dispose
         RaiseEvent FormDisposing()
+        MyBase.Dispose()
         GC.SuppressFinalize(Me)
     End Sub
 End Class
