@@ -1288,8 +1288,6 @@ Namespace LogBridge
 
         '2
         mProgramName = ParseFieldInXMLRecord(sData, "PGM")
-        ' If ParseProgramName throws, mProgramName is already set but the version, the API and the
-        ' OPINFO request below are skipped.
         mCurrentProgram = ParseProgramName(mProgramName)
 
         mProgramVersion = ParseFieldInXMLRecord(sData, "VER")
@@ -1321,8 +1319,8 @@ Namespace LogBridge
 
       ' Tests run in order and the first match wins. IsStateQSOParty is tested before the later
       ' patterns. So a name whose second word is in QSOPartyNames becomes StateQSOParty even when
-      ' a later pattern also occurs in it. A name that matches nothing maps to AmateurContestLog,
-      ' never to None.
+      ' a later pattern also occurs in it, except for the NCJ North American names. A name that
+      ' matches nothing maps to AmateurContestLog, never to None.
       If n.Contains("arrl 10 meter") Then
         ret = EnuContestName.ARRL10Meter
       ElseIf n.Contains("arrl 160 meter") Then
@@ -1357,7 +1355,7 @@ Namespace LogBridge
         ret = EnuContestName.QRPARCI
       ElseIf n.Contains("rac contest") Then
         ret = EnuContestName.RAC
-      ElseIf IsStateQSOParty(n) Then
+      ElseIf Not n.Contains("ncj north american") AndAlso IsStateQSOParty(n) Then
         ret = EnuContestName.StateQSOParty
       ElseIf n.Contains("stew perry") Then
         ret = EnuContestName.StewPerry
@@ -1393,9 +1391,9 @@ Namespace LogBridge
 
     Private Function IsStateQSOParty(pgm As String) As Boolean
       ' Only the second space-separated word is tested. A name with no space, including "", has no
-      ' index 1 and throws here. ParseProgramResponse catches the exception, so the version, the
-      ' API, the OPINFO request and the APIVersion event are all skipped for that reply.
-      Dim second As String = pgm.Split(" ")(1)
+      ' second word and is not treated as a state QSO party.
+      Dim words As String() = pgm.Split(" "c)
+      Dim second As String = If(words.Length > 1, words(1), "")
       If QSOPartyNames.Contains(second) Then
         Return True
       Else
@@ -1993,11 +1991,27 @@ Namespace LogBridge
     End Sub
 
     ' This code added by Visual Basic to correctly implement the disposable pattern.
+    Private disposedValue As Boolean = False
+
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+      If Not disposedValue Then
+        If disposing Then
+          RigPollTimer.Enabled = False
+          RigPollTimer.Dispose()
+          ' The link is closed with no Status event: the program that owns it is going away.
+          RemoveHandler Client.OnDisconnect, AddressOf Client_onDisconnect
+          Disconnet()
+          If DebugOutput IsNot Nothing Then
+            DebugOutput.Dispose()
+          End If
+        End If
+        disposedValue = True
+      End If
     End Sub
 
     ' This code added by Visual Basic to correctly implement the disposable pattern.
     Public Sub Dispose() Implements IDisposable.Dispose
+      Dispose(True)
       GC.SuppressFinalize(Me)
     End Sub
 #End Region
