@@ -54,7 +54,7 @@ Public Class AutoCQSetup
 
     Private Sub BtnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
         Dim myOpenFile As OpenFileDialog = New OpenFileDialog With {
-            .Filter = "Wave Files|*.wav|Midi Files|*.mdi|All Files|*.*",
+            .Filter = "Wave Files|*.wav|Midi Files|*.mid|All Files|*.*",
             .Title = "Fetch a wave file",
             .FilterIndex = 1
         }
@@ -94,7 +94,9 @@ Public Class AutoCQSetup
         mySettings.AutoCQProps = props
 
         ' Save which macro we used for future auto QSOs
-        mySettings.AutoCQMacro = cboBankName.SelectedIndex * 10 + cboMacroName.SelectedIndex
+        If cboMacroName.SelectedIndex >= 0 Then
+            mySettings.AutoCQMacro = cboBankName.SelectedIndex * 10 + cboMacroName.SelectedIndex
+        End If
     End Sub
 
     Private Sub AutoCQSetup_Load(sender As Object, e As EventArgs) Handles Me.Load
