@@ -31,9 +31,9 @@ Public Class ClusterMacroEditorvb
 
         TextBoxMacroID.Text = ClusterMacros(MacroId).Split("|")(0)
 
-        ' Entries are stored as "ID|text". An entry without a pipe throws here, and text after a
-        ' second pipe is neither shown nor kept on save.
-        TextBoxMacroText.Text = ClusterMacros(MacroId).Split("|")(1)
+        ' Entries are stored as "ID|text". An entry without a pipe throws here; everything after
+        ' the first pipe is the text, pipes included.
+        TextBoxMacroText.Text = ClusterMacros(MacroId).Split(New Char() {"|"c}, 2)(1)
 
     End Sub
 

@@ -137,7 +137,7 @@ Public Class DXCluster
       ' The designer Tags "0" to "9" index both ClusterMacros and Macro.
       ibutton = btn.Tag
       ' An entry without "|" makes msg(1) throw.
-      Dim msg() As String = ClsGlobal.ClusterMacros(ibutton).Split("|")
+      Dim msg() As String = ClsGlobal.ClusterMacros(ibutton).Split(New Char() {"|"c}, 2)
       If isTNC Then tnc.WriteData(msg(1) & vbCrLf) Else Cluster.SendData(msg(1) & vbCrLf)
     Else
       ClusterMacroEditorvb.MacroId = btn.Tag
