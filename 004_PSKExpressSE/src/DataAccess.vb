@@ -55,15 +55,18 @@ Public Class DataAccess
     Public Function GetDataTable(ByVal sql As String, ByVal database As String, ByVal logname As String) As DataTable
         Dim da As New DataTable
         Try
-            Dim conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
-            Dim rs As SQLiteDataReader = Nothing
-            conn1.Open()
-            Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
-            rs = command.ExecuteReader()
-            da.Load(rs)
-            da.TableName = logname
-            rs.Close()
-            conn1.Close()
+            Using conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
+                Dim rs As SQLiteDataReader = Nothing
+                conn1.Open()
+                Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
+                rs = command.ExecuteReader()
+                Using rs
+                    da.Load(rs)
+                    da.TableName = logname
+                    rs.Close()
+                End Using
+                conn1.Close()
+            End Using
 
         Catch ex As Exception
             Dim frm3 As New ExceptionHandler()
@@ -77,11 +80,12 @@ Public Class DataAccess
     Public Function ExecuteNonQuery(ByVal sql As String, ByVal database As String) As Integer
         Try
             Dim Err As Integer
-            Dim conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
-            conn1.Open()
-            Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
-            Err = command.ExecuteNonQuery()
-            conn1.Close()
+            Using conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
+                conn1.Open()
+                Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
+                Err = command.ExecuteNonQuery()
+                conn1.Close()
+            End Using
             Return Err
         Catch ex As Exception
             Dim frm3 As New ExceptionHandler()
@@ -99,18 +103,20 @@ Public Class DataAccess
         ' error occurred.
         Dim sql As String = ""
         Try
-            Dim conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + Database)
-            conn1.Open()
-            Dim command As SQLiteCommand = New SQLiteCommand("", conn1)
-            ' All statements share one transaction; Commit is reached only if every statement ran
-            ' without throwing.
-            Dim tr As SQLiteTransaction = conn1.BeginTransaction()
-            For Each sql In arr
-                command.CommandText = sql
-                command.ExecuteNonQuery()
-            Next
-            tr.Commit()
-            conn1.Close()
+            Using conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + Database)
+                conn1.Open()
+                Dim command As SQLiteCommand = New SQLiteCommand("", conn1)
+                ' All statements share one transaction; Commit is reached only if every statement ran
+                ' without throwing.
+                Using tr As SQLiteTransaction = conn1.BeginTransaction()
+                    For Each sql In arr
+                        command.CommandText = sql
+                        command.ExecuteNonQuery()
+                    Next
+                    tr.Commit()
+                End Using
+                conn1.Close()
+            End Using
         Catch ex As Exception
             Dim frm3 As New ExceptionHandler()
             frm3.msg1.Text = "The following error has occured in the ExecuteBatch routine.  Please report this to the development team"
@@ -126,14 +132,16 @@ Public Class DataAccess
     ''' Nothing and a NULL value gives DBNull, whose ToString is empty, so both return "".
     ''' </summary>
     Public Function ExecuteScalar(ByVal sql As String, ByVal database As String) As String
-        Dim conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
-        conn1.Open()
-        Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
-        command.CommandText = sql
-        Dim obj As Object = command.ExecuteScalar()
-        If Not obj Is Nothing Then
-            Return obj.ToString()
-        End If
+        Using conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
+            conn1.Open()
+            Using command As SQLiteCommand = New SQLiteCommand(sql, conn1)
+                command.CommandText = sql
+                Dim obj As Object = command.ExecuteScalar()
+                If Not obj Is Nothing Then
+                    Return obj.ToString()
+                End If
+            End Using
+        End Using
         Return ""  'if no results found and Nothing returned
     End Function
 
@@ -254,15 +262,16 @@ Public Class DataAccess
     ''' </summary>
     Public Function CheckForColumn(ByVal col As String, ByVal logname As String, ByVal database As String) As Boolean
         Dim sql As String = "select " & col & " from " & logname
-        Dim conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
-        conn1.Open()
-        Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
-        Try
-            command.ExecuteNonQuery()
-            Return True
-        Catch ex As Exception
-            Return False
-        End Try
+        Using conn1 As SQLiteConnection = New SQLiteConnection("Data Source=" + database)
+            conn1.Open()
+            Dim command As SQLiteCommand = New SQLiteCommand(sql, conn1)
+            Try
+                command.ExecuteNonQuery()
+                Return True
+            Catch ex As Exception
+                Return False
+            End Try
+        End Using
     End Function
 
     Public Sub UpdateTableQSL(ByVal logname As String)
