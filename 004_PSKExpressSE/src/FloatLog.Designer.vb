@@ -380,14 +380,14 @@ Partial Class FloatLog
         '
         'edrstsnt
         '
-        Me.edrstsnt.Location = New System.Drawing.Point(206, 24)
+        Me.edrstsnt.Location = New System.Drawing.Point(156, 24)
         Me.edrstsnt.Name = "edrstsnt"
         Me.edrstsnt.Size = New System.Drawing.Size(48, 20)
         Me.edrstsnt.TabIndex = 3
         '
         'edrstrcv
         '
-        Me.edrstrcv.Location = New System.Drawing.Point(156, 24)
+        Me.edrstrcv.Location = New System.Drawing.Point(206, 24)
         Me.edrstrcv.Name = "edrstrcv"
         Me.edrstrcv.Size = New System.Drawing.Size(48, 20)
         Me.edrstrcv.TabIndex = 2
