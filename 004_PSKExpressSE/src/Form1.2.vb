@@ -93,7 +93,7 @@ Partial Public Class Form1
         If IO.File.Exists(ClsGlobal.mySettings.DataBaseName) Then
             ClsGlobal.TableList = ClsGlobal.myData.GetTables
         Else
-            ClsGlobal.myData.CreateNewTable(ClsGlobal.mySettings.Logname, ClsGlobal.mySettings.DataBaseName, False, True)
+            ClsGlobal.myData.CreateNewTable("LogBook", ClsGlobal.mySettings.DataBaseName, False, True)
             ClsGlobal.mySettings.Logname = "LogBook"
         End If
         ClsGlobal.TableListMaster = ClsGlobal.myData.GetTablesMaster
