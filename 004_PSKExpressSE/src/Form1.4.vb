@@ -38,8 +38,8 @@ Partial Public Class Form1
         Dim temp As String = ""
 
         ' ADIFTags order matters. NOTES and COUNTRY only fill a field that is still empty, so NAME
-        ' must be tested before NOTES for a real name to win. DXCC overwrites Country whatever
-        ' came before it.
+        ' must be tested before NOTES for a real name to win. A DXCC tag overwrites Country
+        ' whatever came before it.
         For Each adiftag In ADIFTags
             Select Case adiftag
                 ' Date and time arrive as separate tags, so datetime is rebuilt after each one.
@@ -152,7 +152,9 @@ Partial Public Class Form1
                     temp = ProcessAdifTag(adiftag, line)
                     ' Overwrites any Country already taken from the COUNTRY tag, so the DXCC
                     ' entity number wins when both are present.
-                    ProcessADIFLine.Country = ClsGlobal.Dxcc2country(temp)
+                    If temp <> "" Then
+                        ProcessADIFLine.Country = ClsGlobal.Dxcc2country(temp)
+                    End If
             End Select
         Next
 
