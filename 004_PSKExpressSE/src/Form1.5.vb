@@ -315,7 +315,7 @@ Partial Public Class Form1
             myrig.SetFreq(freq)
         ElseIf FENVIDEXLog.Enabled And FENVIDEXLog.IsRigResponse Then
             ' This turns Hz back into MHz for the logger.
-            Dim newfreq As String = (freq / 1000000).ToString
+            Dim newfreq As String = (freq / 1000000).ToString("F5", CultureInfo.CreateSpecificCulture("en-US"))
             FENVIDEXLog.UpdateFrequency(newfreq)
 
         End If
@@ -419,7 +419,7 @@ Partial Public Class Form1
         Dim tmptext As String = mnuQTCText.Text.Replace(":", "")
         If tmptext.StartsWith("QTC") = False Then
             Dim i As Integer = tmptext.LastIndexOf("QTC")
-            tmptext = tmptext.Substring(i + 4).Trim
+            If i >= 0 Then tmptext = tmptext.Substring(Math.Min(i + 4, tmptext.Length)).Trim
         End If
 
         FENVIDEXLog.QTCHeader(tmptext)
@@ -577,12 +577,12 @@ Partial Public Class Form1
             Dim k As String = frm.Frequency
             ' Nothing is sent unless the frequency changed and is numeric.
             If k <> lblContestFreq.Text AndAlso IsNumeric(frm.Frequency) Then
-                Dim newpskfreq As Double = Double.Parse(frm.Frequency) * 1000000
+                Dim newpskfreq As Double = Double.Parse(frm.Frequency, CultureInfo.CreateSpecificCulture("en-US")) * 1000000
                 Dim n3fjpfreq As Double = newpskfreq / 1000000
                 If FENVIDEXEnable And FENVIDEXLog.IsRigResponse Then
                     FENVIDEXLog.UpdateFrequency(n3fjpfreq.ToString("F5", CultureInfo.CreateSpecificCulture("en-US")))
                 ElseIf RadioEnable Then
-                    myrig.SetFreq(Integer.Parse(CStr(newpskfreq)))
+                    myrig.SetFreq(CInt(Math.Round(newpskfreq)))
                     ' The logger is kept in step with a frequency set through the local rig.
                     If FENVIDEXEnable Then FENVIDEXLog.UpdateFrequency(n3fjpfreq.ToString("F5", CultureInfo.CreateSpecificCulture("en-US")))
                 End If
@@ -610,9 +610,13 @@ Partial Public Class Form1
         dr = ofg.ShowDialog(Me)
         If dr = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Dim buf As String = File.ReadAllText(ofg.FileName)
-        ' records(0) holds the bank names and records(1) to records(100) the macros. A file with
-        ' fewer records throws here after the bank names have already been replaced.
+        ' records(0) holds the bank names and records(1) to records(100) the macros. A file that
+        ' does not match this layout is rejected before anything is replaced.
         Dim records() As String = buf.Split("*"c)
+        If Not MacroRecordsValid(records) Then
+            MessageBox.Show(Me, "The macro file is not in the expected format. Nothing was imported.")
+            Exit Sub
+        End If
         mySettings.MacroBankNames = records(0).Split(","c)
         For i As Integer = 1 To 100
 
@@ -635,6 +639,19 @@ Partial Public Class Form1
 
 
     End Sub
+
+    Private Shared Function MacroRecordsValid(ByVal records() As String) As Boolean
+        If records.Length < 101 Then Return False
+        For i As Integer = 101 To records.Length - 1
+            If records(i).Trim.Length > 0 Then Return False
+        Next
+        For i As Integer = 1 To 100
+            Dim parts() As String = records(i).Split(New Char() {":"c}, 3)
+            Dim idx As Integer
+            If parts.Length < 3 OrElse Not Integer.TryParse(parts(0), idx) OrElse idx < 0 OrElse idx > 99 Then Return False
+        Next
+        Return True
+    End Function
 
     Private Sub SendToCountyToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles SendToCountyToolStripMenuItem.DropDownOpening
         SendToCounty1.Text = currWord(0)
