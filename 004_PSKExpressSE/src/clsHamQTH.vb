@@ -41,6 +41,7 @@ Public Class clsHamQTH
             ' ORs TLS 1.2 into the current setting rather than assigning it, so protocols already
             ' enabled for the process stay enabled.
             ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
+            If wc IsNot Nothing Then wc.Dispose()
             wc = New WebClient()
             strm = wc.OpenRead(url)
             ' InferSchema names tables after XML elements (HamQTH, session, search), and the
@@ -75,6 +76,8 @@ Public Class clsHamQTH
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "XML Error")
+        Finally
+            If strm IsNot Nothing Then strm.Close()
         End Try
     End Sub
 
@@ -87,6 +90,7 @@ Public Class clsHamQTH
             QTHData.Clear()
 
             ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
+            If wc IsNot Nothing Then wc.Dispose()
             wc = New WebClient()
             strm = wc.OpenRead(url)
             QTHData.ReadXml(strm, System.Data.XmlReadMode.InferSchema)
@@ -103,6 +107,8 @@ Public Class clsHamQTH
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "XML Error")
+        Finally
+            If strm IsNot Nothing Then strm.Close()
         End Try
         Return tfccr
     End Function
@@ -170,8 +176,8 @@ Public Class clsHamQTH
         If Not Me.disposedValue Then
             If disposing Then
                 QTHData.Dispose()
-                wc.Dispose()
-                strm.Dispose()
+                If wc IsNot Nothing Then wc.Dispose()
+                If strm IsNot Nothing Then strm.Dispose()
             End If
         End If
         Me.disposedValue = True
