@@ -22,6 +22,7 @@ Public Class clsMenuRenderer
         ' The gradient fills the whole affected area over whatever the base renderer drew.
         Dim bgLin As New LinearGradientBrush(e.AffectedBounds, clsColors.clrHorBG_GrayBlue, clsColors.clrHorBG_White, LinearGradientMode.Horizontal)
         e.Graphics.FillRectangle(bgLin, e.AffectedBounds)
+        bgLin.Dispose()
     End Sub
 
     '==== Image Margin ====
@@ -52,6 +53,11 @@ Public Class clsMenuRenderer
         e.Graphics.FillRectangle(whiteBrush, whiteArea)
 
         e.Graphics.DrawRectangle(bdrPen, bdrArea)
+        imageBrush.Dispose()
+        lineBrush.Dispose()
+        whiteBrush.Dispose()
+        bgBrush.Dispose()
+        bdrPen.Dispose()
 
     End Sub
 
@@ -68,6 +74,8 @@ Public Class clsMenuRenderer
             e.Graphics.FillRectangle(borderBrush, borderArea)
             e.Graphics.FillRectangle(areaBrush, bgArea)
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
+            borderBrush.Dispose()
+            areaBrush.Dispose()
         Else
             Dim borderArea As New Rectangle(3, 1, 20, 20)
             Dim bgArea As New Rectangle(4, 2, 18, 18)
@@ -76,6 +84,8 @@ Public Class clsMenuRenderer
             e.Graphics.FillRectangle(borderBrush, borderArea)
             e.Graphics.FillRectangle(areaBrush, bgArea)
             e.Graphics.DrawImage(e.Image, New Point(5, 3))
+            borderBrush.Dispose()
+            areaBrush.Dispose()
 
         End If
     End Sub
@@ -91,6 +101,8 @@ Public Class clsMenuRenderer
         Dim whiteArea As New Rectangle(32, 4, e.Item.Width - 32, 1)
         e.Graphics.FillRectangle(lineBrush, lineArea)
         e.Graphics.FillRectangle(whiteBrush, whiteArea)
+        lineBrush.Dispose()
+        whiteBrush.Dispose()
 
     End Sub
 
@@ -110,8 +122,8 @@ Public Class clsMenuRenderer
             If e.Item.IsOnDropDown = False AndAlso e.Item.Selected = True Then
                 Dim highlightArea As New Rectangle(3, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim highlightBrush As New LinearGradientBrush(highlightArea, clsColors.clrSelectedBG_White, clsColors.clrSelectedBG_Header_Blue, LinearGradientMode.Vertical)
-                Dim borderBrush As New SolidBrush(clsColors.clrToolstripBtn_Border)
                 e.Graphics.FillRectangle(highlightBrush, highlightArea)
+                highlightBrush.Dispose()
 
                 clsColors.DrawRoundedRectangle(e.Graphics, highlightArea.Left - 1, highlightArea.Top - 1, highlightArea.Width, highlightArea.Height + 1, 4, clsColors.clrToolstripBtn_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, highlightArea.Left - 2, highlightArea.Top - 2, highlightArea.Width + 2, highlightArea.Height + 3, 4, Color.White)
@@ -121,8 +133,8 @@ Public Class clsMenuRenderer
                 ' with a single border.
                 Dim highlightArea As New Rectangle(4, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim highlightBrush As New LinearGradientBrush(highlightArea, clsColors.clrSelectedBG_White, clsColors.clrSelectedBG_Blue, LinearGradientMode.Vertical)
-                Dim borderBrush As New SolidBrush(clsColors.clrSelectedBG_Border)
                 e.Graphics.FillRectangle(highlightBrush, highlightArea)
+                highlightBrush.Dispose()
 
                 clsColors.DrawRoundedRectangle(e.Graphics, highlightArea.Left - 1, highlightArea.Top - 1, highlightArea.Width, highlightArea.Height + 1, 6, clsColors.clrSelectedBG_Border)
                 e.Item.ForeColor = Color.Black
@@ -132,8 +144,8 @@ Public Class clsMenuRenderer
             If (CType(e.Item, ToolStripMenuItem).DropDown.Visible = True AndAlso e.Item.IsOnDropDown = False) Then
                 Dim highlightArea As New Rectangle(3, 2, e.Item.Width - 6, e.Item.Height - 4)
                 Dim highlightBrush As New LinearGradientBrush(highlightArea, Color.White, clsColors.clrSelectedBG_Drop_Blue, LinearGradientMode.Vertical)
-                Dim borderBrush As New SolidBrush(clsColors.clrSelectedBG_Drop_Border)
                 e.Graphics.FillRectangle(highlightBrush, highlightArea)
+                highlightBrush.Dispose()
                 clsColors.DrawRoundedRectangle(e.Graphics, highlightArea.Left - 1, highlightArea.Top - 1, highlightArea.Width, highlightArea.Height + 1, 4, clsColors.clrSelectedBG_Drop_Border)
                 clsColors.DrawRoundedRectangle(e.Graphics, highlightArea.Left - 2, highlightArea.Top - 2, highlightArea.Width + 2, highlightArea.Height + 3, 4, Color.White)
                 e.Item.ForeColor = Color.Black
