@@ -30,6 +30,7 @@ Public Class csvImport
             filename = OpenFileDialog.FileName
             txtCSVFile.Text = filename
             inputfile = System.IO.File.ReadAllLines(filename)
+            If inputfile.Length = 0 Then Return
             inputfields = inputfile(0).Split(",")
             txtFields.Text = inputfile(0)
             CreateFields()
@@ -43,6 +44,18 @@ Public Class csvImport
         ' number of input fields is the number of fields to which
         ' we will map to a column in the database
         numInputFields = inputfields.Length
+
+        ' Remove the rows created for a previously selected file
+        If cboInputFields IsNot Nothing Then
+            For i = 0 To cboInputFields.Length - 1
+                tl1.Controls.Remove(cboInputFields(i))
+                tl1.Controls.Remove(cboOuputFields(i))
+                cboInputFields(i).Dispose()
+                cboOuputFields(i).Dispose()
+                tl1.RowStyles.RemoveAt(tl1.RowStyles.Count - 1)
+            Next i
+            Me.Height = Me.Height - 10
+        End If
 
         ' cbo arrays match number of fields in the input file
         ReDim cboInputFields(0 To numInputFields - 1)
