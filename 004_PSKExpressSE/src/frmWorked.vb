@@ -32,10 +32,14 @@ Public Class FrmWorked
     End Function
 
     Private Sub DoWork(c As clsWKD)
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of clsWKD)(AddressOf DoWork), c)
+            Return
+        End If
 
         Worked_stru = c
-        ' This runs on a worker thread: the queries run here, the window's controls are set on
-        ' the UI thread.
+        ' Execute starts this on a worker thread, which hands it to the UI thread above, so calls
+        ' made in quick succession run one after another.
         Invoke(Sub() DataGridView1.Rows.Clear())
         Invoke(Sub() lblBand.Text = Worked_stru.band)
 
