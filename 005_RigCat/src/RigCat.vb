@@ -90,9 +90,9 @@ Public Class RigCat
     Public Sub SetFreq(freq As Integer)
         If Not OmniRigEngine Is Nothing Then
             ' Uses Freq when the rig exposes it, otherwise falls back to FreqA.
-            If Rig.IsParamReadable(RigParamX.PM_FREQ) Then
+            If Rig.IsParamWriteable(RigParamX.PM_FREQ) Then
                 Rig.Freq = freq
-            ElseIf Rig.IsParamReadable(RigParamX.PM_FREQA) Then
+            ElseIf Rig.IsParamWriteable(RigParamX.PM_FREQA) Then
                 Rig.FreqA = freq
             End If
         End If
@@ -135,8 +135,8 @@ Public Class RigCat
     End Sub
 
     Public Sub VFOEqual()
-        ' Copies only VFO B's frequency into VFO A.
-        Rig.FreqA = Rig.FreqB
+        ' Sends the rig's VFO-equal command.
+        Rig.Vfo = RigParamX.PM_VFOEQUAL
     End Sub
 
     Public Sub Split(state As Boolean)
@@ -210,6 +210,7 @@ Public Class RigCat
     ''' thread.
     ''' </summary>
     Private Sub ShowRigParams()
+        Dim Rig As RigX = Me.Rig
         If Not Rig Is Nothing Then
             ' FirstPass is False only on the first selection and is never reset, so later
             ' selections skip this forced read.
@@ -263,6 +264,7 @@ Public Class RigCat
     End Sub
 
     Private Sub ShowRigType()
+        Dim Rig As RigX = Me.Rig
         If Not Rig Is Nothing Then
             RaiseEvent onRigType(Rig.RigType)
         End If
