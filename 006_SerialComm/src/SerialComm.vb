@@ -11,7 +11,7 @@ Public Class SerialComm : Implements IDisposable
         Dim baudRate As Integer = _Baud
         Dim Parity As Parity = Nothing
         Dim dataBits As Integer = _Databits
-        Dim stopBits As StopBits = Nothing
+        Dim stopBits As StopBits = StopBits.One
 
         ' The parity name is matched case-insensitively, so "even" and "Even" both select
         ' Parity.Even.
@@ -24,7 +24,7 @@ Public Class SerialComm : Implements IDisposable
         End Select
 
         Select Case _Stopbits
-            Case 0 : stopBits = stopBits.None
+            Case 0 : stopBits = stopBits.One
             ' Stop bits come in tenths: 10 is one, 15 is one and a half, 20 is two.
             Case 10 : stopBits = stopBits.One
             Case 15 : stopBits = stopBits.OnePointFive
