@@ -37,6 +37,7 @@ Public Class clsQRZXML
             ' A new DataSet for every call means WriteBox only ever sees the latest reply.
             QRZData = New DataSet("QData")
             ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
+            If wc IsNot Nothing Then wc.Dispose()
             wc = New WebClient()
             wc.UseDefaultCredentials = True
             ' This service separates query parameters with ';', as built in doLogin and
@@ -136,7 +137,7 @@ Public Class clsQRZXML
         If Not Me.disposedValue Then
             If disposing Then
                 QRZData.Dispose()
-                wc.Dispose()
+                If wc IsNot Nothing Then wc.Dispose()
             End If
         End If
         Me.disposedValue = True
