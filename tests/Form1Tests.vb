@@ -302,6 +302,11 @@ Public Class Form1Tests
                          f.FloatingLogToolStripMenuItem.PerformClick()
                          Dim fl = PSKExpressSE.My.MyProject.Forms.FloatLog
                          Assert.Equal(band, fl.cboBand.Text)
+                         ' Each report box stands under its own caption, the sent one under RptSnt.
+                         For Each box In {fl.edrstsnt, fl.edrstrcv}
+                             Dim caption = fl.GroupBox5.Controls.OfType(Of Label).OrderBy(Function(l) Math.Abs(l.Left - box.Left) + Math.Abs(l.Top - box.Top)).First()
+                             Assert.Equal(If(box Is fl.edrstsnt, "RptSnt", "RptRcv"), caption.Text)
+                         Next
                          fl.rbUS.PerformClick()
                          fl.cboState.SelectedIndex = 1
                          fl.cboCounty.SelectedIndex = 0

@@ -95,10 +95,12 @@ Public Class LogbookTests
                     Assert.Equal("MIDDLESEX", w1("County"))
                     Assert.Equal(1L, w1("QSLRcvd"))
                     Assert.Equal("2024-04-01", w1("QSLRcvdDate"))
-                    ' A record's NOTES stand for its name when it has no NAME.
-                    IO.File.WriteAllText(file, "<CALL:5>K9XYZ <QSO_DATE:8>20240301 <TIME_ON:4>1230 <NOTES:4>Fred <eor>")
+                    ' A record's NOTES stand for its name when it has no NAME, and its COUNTRY stays when it has no DXCC.
+                    IO.File.WriteAllText(file, "<CALL:5>K9XYZ <QSO_DATE:8>20240301 <TIME_ON:4>1230 <NOTES:4>Fred <COUNTRY:6>Canada <eor>")
                     Answer(Sub() f.mnuImportADIF.PerformClick(), Sub(d) FileOr(d, file))
-                    Assert.Equal("FRED", Rows("select Name from Imported where Callsign = 'K9XYZ'").Rows(0)("Name"))
+                    Dim k9 = Rows("select Name, Country from Imported where Callsign = 'K9XYZ'").Rows(0)
+                    Assert.Equal("FRED", k9("Name"))
+                    Assert.Equal("CANADA", k9("Country"))
                 End Sub)
     End Sub
 

@@ -115,6 +115,15 @@ Public Class LoggerLinkTests
                 Assert.Contains("VK2YY", spots)
                 Assert.Equal(2, fields.Count)
                 Assert.True(sn)
+                ' The logger's name picks the contest, and a name of one word still gives its version.
+                Dim programs As New Dictionary(Of String, LogClient.EnuContestName) From {
+                    {"NCJ North American Sprint", LogClient.EnuContestName.NCJSprint}, {"Logger", LogClient.EnuContestName.AmateurContestLog}}
+                For Each pgm In programs
+                    Dim b = Encoding.UTF8.GetBytes($"<CMD><PROGRAMRESPONSE><PGM>{pgm.Key}</PGM><VER>{pgm.Key.Length}</VER></CMD>" & vbCrLf)
+                    stream.Write(b, 0, b.Length)
+                    Assert.True(SpinWait.SpinUntil(Function() log.ProgramVersion = pgm.Key.Length.ToString, 5000), pgm.Key)
+                    Assert.Equal(pgm.Value, log.CurrentProgram)
+                Next
             End Using
         Finally
             log.Enabled = False
