@@ -152,8 +152,8 @@ Public Class Form1Tests
                      f.cboCountry.SelectedItem = "Japan"
                      f.DXCCToolStripMenuItem1.PerformClick()
                      Dim worked = PSKExpressSE.My.MyProject.Forms.FrmWorked
-                     ' FrmWorked fills its grid from a worker thread (issue 16 marshals it): its
-                     ' window is not painted until the rows are there.
+                     ' FrmWorked fills its grid after Execute has returned: its window is not
+                     ' painted until the rows are there.
                      Threading.SpinWait.SpinUntil(Function() worked.DataGridView1.Rows.Count >= 4, 3000)
                      Threading.Thread.Sleep(300)
                      Assert.True(RunUntil(Function() worked.DataGridView1.Rows.Count >= 4 AndAlso

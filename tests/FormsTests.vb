@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports PSKExpressSE
 Imports Xunit
 
-' The windows Form1's menus open (issue 8), filled in and closed with their own buttons.
+' The windows Form1's menus open, filled in and closed with their own buttons.
 <Collection("WinForms")>
 Public Class FormsTests
     <Fact>

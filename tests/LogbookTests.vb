@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports PSKExpressSE
 Imports Xunit
 
-' The logbook's jobs (issue 16) from the program's menus and windows, on a log database of the
+' The logbook's jobs from the program's menus and windows, on a log database of the
 ' test's own: its dialogs are filled in and closed, Mono's file dialogs given a path.
 <Collection("WinForms")>
 Public Class LogbookTests
