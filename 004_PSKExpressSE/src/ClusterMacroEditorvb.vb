@@ -7,8 +7,6 @@ Public Class ClusterMacroEditorvb
     Public MacroId As Integer
 
     Public Sub New()
-        Dim culture As CultureInfo = New CultureInfo("en-US")
-
         SetDefaultCulture(New CultureInfo("en-US"))
         ' This call is required by the designer.
         InitializeComponent()

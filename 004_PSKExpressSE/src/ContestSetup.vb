@@ -1,6 +1,5 @@
 Public Class ContestSetup
   Public Sub New()
-    Dim MyCultureinfo As New Globalization.CultureInfo("en-US")
     Call ClsGlobal.SetDefaultCulture(New Globalization.CultureInfo("en-US"))
     ' This call is required by the designer.
     InitializeComponent()

@@ -12,7 +12,6 @@ Public Class DXCluster
   Dim ShowDXBuffer() As String = {} 'An array of lines of SH/DX data
 
   Public Sub New()
-    Dim cic As New System.Globalization.CultureInfo("en-US")
     ClsGlobal.SetDefaultCulture(New System.Globalization.CultureInfo("en-US"))
     ' This call is required by the designer.
     InitializeComponent()

@@ -44,7 +44,6 @@ Public Class DataAccess
 
 
     Sub New()
-        Dim culture As New Globalization.CultureInfo("en-US")
         SetDefaultCulture(New Globalization.CultureInfo("en-US"))
     End Sub
 

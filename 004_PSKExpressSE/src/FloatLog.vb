@@ -9,7 +9,6 @@ Public Class FloatLog
 
     Public Sub New()
         ' This call is required by the designer.
-        Dim ci As New CultureInfo("en-US")
         ' The culture is set to en-US before the controls are created.
         ClsGlobal.SetDefaultCulture(New CultureInfo("en-US"))
         InitializeComponent()

@@ -6,7 +6,6 @@ Public Class LookpConfig
 
         ' This call is required by the Windows Form Designer.
 
-        Dim ci As New CultureInfo("en-US")
         ClsGlobal.SetDefaultCulture(New CultureInfo("en-US"))
 
         InitializeComponent()

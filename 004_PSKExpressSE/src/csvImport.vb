@@ -12,7 +12,6 @@ Public Class csvImport
 
     Public Sub New()
         'Set the culture to en-US to avoid problems with list seperators etc
-        Dim sEnUs As New Globalization.CultureInfo("en-US")
         ' Set the number format for the current thread.
         ClsGlobal.SetDefaultCulture(New Globalization.CultureInfo("en-US"))
         ' This call is required by the designer.

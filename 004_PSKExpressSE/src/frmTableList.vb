@@ -3,7 +3,6 @@ Public Class frmTableList
 
     Public Sub New()
 
-        Dim oldCulture As New Globalization.CultureInfo("en-US")
         ClsGlobal.SetDefaultCulture(New System.Globalization.CultureInfo("en-US"))
 
         InitializeComponent()

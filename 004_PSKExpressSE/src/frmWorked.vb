@@ -251,7 +251,6 @@ Public Class FrmWorked
 
     Sub New()
 
-        Dim o As System.Globalization.CultureInfo = New System.Globalization.CultureInfo("en-US")
         ClsGlobal.SetDefaultCulture(New System.Globalization.CultureInfo("en-US"))
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
