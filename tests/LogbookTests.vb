@@ -200,6 +200,12 @@ Public Class LogbookTests
                         Dim text = IO.File.ReadAllText(file)
                         Assert.Contains("<call:6>DL1ABC", text)
                         Assert.DoesNotContain("W1AW", text)
+                        ' An apostrophe is matched as typed, and a number column takes text as 0.
+                        t.txtFilter.Text = "O'B"
+                        t.cboFilter.SelectedItem = "Name"
+                        Assert.Equal(0, t.BindingSource1.Count)
+                        t.cboFilter.SelectedItem = "pkey"
+                        Assert.Equal(0, t.BindingSource1.Count)
                     Finally
                         AnswerDialogs(Sub() t.Close(), DialogResult.Cancel)
                     End Try

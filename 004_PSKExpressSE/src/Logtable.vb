@@ -85,12 +85,13 @@ Public Class Logtable
     Private Sub CboFilter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFilter.SelectedIndexChanged
         If txtFilter.Text <> String.Empty Then
             ' Number columns match exactly and all others by substring. For example, dxcc with 291
-            ' gives "dxcc=291", and call with K1 gives "call LIKE '%K1%'". The filter is rebuilt
-            ' only when the column choice changes.
+            ' gives "dxcc=291", and call with K1 gives "call LIKE '%K1%'". Text that is no number
+            ' counts as 0 in a number column, and an apostrophe is doubled inside the quotes. The
+            ' filter is rebuilt only when the column choice changes.
             If NumberFields.Contains(cboFilter.SelectedItem) Then
-                filter = cboFilter.SelectedItem + "=" + txtFilter.Text
+                filter = cboFilter.SelectedItem + "=" & Val(txtFilter.Text)
             Else
-                filter = cboFilter.SelectedItem + " LIKE '%" + txtFilter.Text + "%'"
+                filter = cboFilter.SelectedItem + " LIKE '%" + txtFilter.Text.Replace("'", "''") + "%'"
             End If
             BindingSource1.Filter = filter
         End If
