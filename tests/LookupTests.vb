@@ -185,6 +185,13 @@ Public Class LookupTests
                                            RunUntil(Function() f.edName.Text = "Alice")
                                        End Sub))
             Assert.Equal({"Alice", "United States", "CT"}, {f.edName.Text, f.cboCountry.Text, f.cboState.Text})
+            ' Cancel keeps the saved choice.
+            OnDialog(Of LookpConfig)(Sub() f.LookupToolStripMenuItem1.PerformClick(),
+                                     Sub(d)
+                                         d.rbNone.Checked = True
+                                         d.btnCancel.PerformClick()
+                                     End Sub)
+            Assert.Equal(LookupType.FCCLookup, CType(ClsGlobal.mySettings.LookUpType, LookupType))
             f.LookupToolStripMenuItem.PerformClick()
             Dim look = Application.OpenForms.OfType(Of frmlook).Last
             Assert.Contains("12 Main St", look.TextBox1.Text)

@@ -76,11 +76,15 @@ Public Class LookpConfig
     End Sub
 
     ''' <summary>
-    ''' This runs on every close, Accept, Cancel or the close box, and nothing here checks
-    ''' DialogResult. The stored value is the checked button's Tag, so each Tag must match the
-    ''' LookupType numbering that Load compares against.
+    ''' This runs on every close, Accept, Cancel or the close box; only Accept keeps the edited
+    ''' settings, and the layout is saved on each close. The stored value is the checked button's
+    ''' Tag, so each Tag must match the LookupType numbering that Load compares against.
     ''' </summary>
     Private Sub LookpConfig_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If DialogResult <> DialogResult.OK Then
+            SaveFormProperties(mySettings.LookupConfigProps, Me)
+            Exit Sub
+        End If
         If rbNone.Checked Then
             mySettings.LookUpType = CInt(rbNone.Tag)
         ElseIf rbFCCLookup.Checked Then
