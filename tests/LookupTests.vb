@@ -117,7 +117,11 @@ Public Class LookupTests
 
             f.FloatingLogToolStripMenuItem.PerformClick()
             Dim fl = PSKExpressSE.My.MyProject.Forms.FloatLog
-            ' The floating log's handler fills its fields one by one, the county last.
+            ' The floating log's handler fills its fields one by one, the county last, on the
+            ' window's own thread; on 10M its Ten-Ten box only when the setting says so.
+            Control.CheckForIllegalCrossThreadCalls = True
+            fl.cboBand.SelectedItem = "10M"
+            ClsGlobal.mySettings.AutoFillTenTen = False
             For Each c In {"G4ABC", "K1ABC"}
                 fl.edcall.Text = c
                 Assert.Empty(AnswerDialogs(Sub()
@@ -129,6 +133,7 @@ Public Class LookupTests
             Assert.Equal({"John", "FN31nq", "United States", "CT", "Hartford", "15 KM @ 252 Degrees"},
                          {fl.edname.Text, fl.edgrid.Text, fl.cboCountry.Text, fl.cboState.Text, fl.cboCounty.Text, fl.lblGeo.Text})
             Assert.True(fl.rbUS.Checked)
+            Assert.Equal("", fl.edtenten.Text)
             Assert.InRange(fl.lblGeo.Right, 0, fl.ClientSize.Width)
             fl.edcall.Text = "K9XYZ"
             Assert.Empty(AnswerDialogs(Sub()
@@ -138,6 +143,7 @@ Public Class LookupTests
             Assert.Equal({"John", "FN31nq", "United States"}, {fl.edname.Text, fl.edgrid.Text, fl.cboCountry.Text})
             fl.Close()
         Finally
+            Control.CheckForIllegalCrossThreadCalls = False
             ClsGlobal.mySettings.LookUpType = LookupType.None
             f.Close()
         End Try

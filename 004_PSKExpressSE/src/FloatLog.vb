@@ -183,11 +183,15 @@ Public Class FloatLog
     ''' </summary>
     Private Delegate Sub SetControlTextInvoker(ByVal ctl As TextBox, ByVal text As String)
     ''' <summary>
-    ''' Handles ThreadComplete from the lookup started in DoLookup. Control updates go through
-    ''' Invoke so that they run on the thread that owns the controls.
+    ''' Handles ThreadComplete from the lookup started in DoLookup. It raises the event on its own
+    ''' thread, so the handler runs again through Invoke on the thread that owns the controls.
     ''' </summary>
     Public Sub LookupEventHandler(res As tfccrec) Handles OLookup.ThreadComplete
         Try
+            If InvokeRequired Then
+                Invoke(Sub() LookupEventHandler(res))
+                Exit Sub
+            End If
             ' A call the look-up did not find leaves the fields as they are.
             If res.callsign = "" Then
                 LastLookupResults = "No record found for " & edcall.Text
@@ -225,7 +229,7 @@ Public Class FloatLog
             edepc.Text = res.EPC
             edepc.Invoke(New SetControlTextInvoker(AddressOf SetControlText), edepc, res.EPC)
 
-            If cboBand.SelectedItem = "10M" Then
+            If cboBand.SelectedItem = "10M" And ClsGlobal.mySettings.AutoFillTenTen Then
                 edtenten.Invoke(New SetControlTextInvoker(AddressOf SetControlText), edtenten, res.tenten)
                 edbvp.Invoke(New SetControlTextInvoker(AddressOf SetControlText), edbvp, res.vp)
             End If
