@@ -156,5 +156,29 @@ Public Class WebTests
         Assert.Equal("Republic of Kosovo", Assert.Single(dt.Rows.Cast(Of DataRow))(0))
         ' The same version again asks nothing.
         Assert.Empty(AnswerDialogs(AddressOf ClsGlobal.CheckCountryUpdate))
+        ' A newer version sent chunked, with no length, is read too.
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim published = ClsGlobal.mySettings.CountryUpdateVersionURL
+        Using http As New HttpListener
+            http.Prefixes.Add($"http://127.0.0.1:{port}/")
+            http.Start()
+            http.BeginGetContext(Sub(ar)
+                                     Dim response = http.EndGetContext(ar).Response
+                                     response.SendChunked = True
+                                     Dim body = Text.Encoding.ASCII.GetBytes("20261202")
+                                     response.OutputStream.Write(body, 0, body.Length)
+                                     response.Close()
+                                 End Sub, Nothing)
+            ClsGlobal.mySettings.CountryUpdateVersionURL = $"http://127.0.0.1:{port}/version"
+            Try
+                seen = AnswerDialogs(AddressOf ClsGlobal.CheckCountryUpdate, DialogResult.No)
+            Finally
+                ClsGlobal.mySettings.CountryUpdateVersionURL = published
+            End Try
+        End Using
+        Assert.Contains("An updated country file is available", Assert.Single(seen))
     End Sub
 End Class

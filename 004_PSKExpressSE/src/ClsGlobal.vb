@@ -1336,7 +1336,8 @@ Class ClsGlobal
         hwrq.Timeout = 30000
         Try
             hwrp = hwrq.GetResponse
-            If hwrp.ContentLength > 0 Then
+            ' A length of -1 is unknown (a chunked reply), and that body is read too.
+            If hwrp.ContentLength <> 0 Then
                 sr = New System.IO.StreamReader(hwrp.GetResponseStream)
                 s = sr.ReadToEnd()
             End If
