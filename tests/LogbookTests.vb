@@ -58,8 +58,10 @@ Public Class LogbookTests
         Return ClsGlobal.myData.GetDataTable(sql, ClsGlobal.mySettings.DataBaseName, "t")
     End Function
 
-    Private Shared Sub AddQso(call1 As String, band As String, mode As String, country As String, state As String, Optional tenten As String = "")
+    Private Shared Sub AddQso(call1 As String, band As String, mode As String, country As String, state As String, Optional tenten As String = "",
+                              Optional exchange As String = "")
         ClsGlobal.myData.AddRecord(New DataAccess.TLogRec With {.datetime = "2024-03-01 12:30:00", .Callsign = call1, .Name = "Al", .Band = band,
+                                   .RstSnt = If(exchange = "", "", "599"), .ExchangeRcvd = exchange,
                                    .Mode = mode, .Country = country, .State = state, .County = If(state = "", "", "Middlesex"), .tenten = tenten,
                                    .QSLRcvd = 1, .QSLRcvdDate = "2024-04-01"}, ClsGlobal.mySettings.Logname, ClsGlobal.mySettings.DataBaseName)
     End Sub
@@ -67,7 +69,7 @@ Public Class LogbookTests
     <Fact>
     Public Sub AdifExportThenImportGivesTheQsosBackAndCancelExportsNothing()
         WithLog(Sub(f)
-                    AddQso("W1AW", "40M", "RTTY", "United States", "MA")
+                    AddQso("W1AW", "40M", "RTTY", "United States", "MA", exchange:="042")
                     AddQso("DL1ABC", "20M", "PSK31", "Germany", "")
                     Dim file As String = Path.Combine(ClsGlobal.UserDataFolder, "export.adi")
                     ' Cancel in the range dialog exports nothing.
@@ -75,6 +77,8 @@ Public Class LogbookTests
                     Assert.False(IO.File.Exists(file))
                     Answer(Sub() f.mnuExport.PerformClick(), Sub(d) FileOr(d, file))
                     Assert.Equal(2, IO.File.ReadAllText(file).Split({"<eor>"}, StringSplitOptions.None).Length - 1)
+                    ' SRX carries the received exchange, not the sent report.
+                    Assert.Contains("<srx:3>042<", IO.File.ReadAllText(file))
 
                     ClsGlobal.myData.CreateNewTable("Imported", ClsGlobal.mySettings.DataBaseName)
                     ClsGlobal.mySettings.Logname = "Imported"

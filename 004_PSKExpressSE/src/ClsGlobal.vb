@@ -1042,10 +1042,10 @@ Class ClsGlobal
         Catch
         End Try
         Try
-            If Not IsDBNull(row.Item("RSTSNT")) Then
-                If row.Item("RSTSNT").Length > 0 Then
-                    ln = row.Item("RSTSNT").Length
-                    adiflogline = adiflogline + "<srx:" & ln.ToString & ">" + row.Item("RSTSNT")
+            If Not IsDBNull(row.Item("Exchange_Rcvd")) Then
+                If row.Item("Exchange_Rcvd").Length > 0 Then
+                    ln = row.Item("Exchange_Rcvd").Length
+                    adiflogline = adiflogline + "<srx:" & ln.ToString & ">" + row.Item("Exchange_Rcvd")
                 End If
             End If
         Catch
