@@ -109,6 +109,16 @@ Public Class LogbookTests
     End Sub
 
     <Fact>
+    Public Sub YgpskImportSkipsTheHeaderAndABlankLine()
+        WithLog(Sub(f)
+                    Dim file As String = Path.Combine(ClsGlobal.UserDataFolder, "ygpsk.csv")
+                    IO.File.WriteAllLines(file, {"DATE,TIME,CALL,NAME", "2024-03-01,930,W1AW,Joe", "", "2024-03-02,1200,DL1ABC,Hans"})
+                    Answer(Sub() f.mnuImportYGPSK.PerformClick(), Sub(d) FileOr(d, file))
+                    Assert.Equal({"DL1ABC", "W1AW"}, Rows("select Callsign from LogBook order by Callsign").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CsvImportTakesTheMappedFieldsAndRefusesALineThatLacksOne()
         WithLog(Sub(f)
                     Dim good As String = Path.Combine(ClsGlobal.UserDataFolder, "good.csv")

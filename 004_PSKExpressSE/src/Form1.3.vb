@@ -393,9 +393,9 @@ Partial Public Class Form1
             progressBar1.Visible = True
 
             For Each line As String In lines
-                ' A line starting with "DATE" is treated as the header and skipped. Every line
-                ' must be at least four characters long, or Substring throws.
-                If line.Substring(0, 4).ToUpper = "DATE" Then
+                ' A line starting with "DATE" is treated as the header and skipped, and so is a
+                ' line shorter than four characters, such as a blank one.
+                If line.Length < 4 OrElse line.Substring(0, 4).ToUpper = "DATE" Then
                     Continue For
                 End If
                 ' The progress bar's Maximum is not set here, so the value wraps with Mod 100 to
