@@ -307,7 +307,7 @@ Class ClsGlobal
                 Return "2"
             Case 220.0 To 225.0
                 Return "1.25"
-            Case 440.0 To 450.0
+            Case 430.0 To 450.0
                 Return "70"
             Case Else
                 Return "23"
