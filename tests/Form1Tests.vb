@@ -236,6 +236,9 @@ Public Class Form1Tests
                      f.mnuChannel3.PerformClick()
                      Assert.True(f.frmChannels(2).IsDisposed)
                      Assert.Equal(0S, f.mm.bRxEnabled(3))
+                     ' The palette is saved in the data folder, one entry a line.
+                     f.mnuOptionSaveWaterfallPlatele.PerformClick()
+                     Assert.Equal(7, IO.File.ReadAllLines(ClsGlobal.UserDataFolder & "WaterPalette").Length)
                  End Sub)
     End Sub
 

@@ -345,7 +345,7 @@ Partial Public Class Form1
             colors(i) = red.ToString & vbTab & green.ToString & vbTab & blue.ToString
         Next
 
-        System.IO.File.WriteAllLines("c:\WaterPalette", colors)
+        System.IO.File.WriteAllLines(ClsGlobal.UserDataFolder & "WaterPalette", colors)
 
     End Sub
 
