@@ -76,9 +76,12 @@ Public Class RigControlTests
                 f.rbRig2.PerformClick()
                 Assert.True(UiHelpers.RunUntil(Function() f.lblRigName.Text = "Stand-in rig 2" AndAlso f.lblContestFreq.Text = "14.07000"))
                 f.rbRig1.PerformClick()
-            Finally
-                f.RadioEnable = False
+                ' Closing releases the rig and keeps radio control on for the next start.
                 f.Close()
+                Assert.True(PSKExpressSE.ClsGlobal.mySettings.RadioEnable)
+            Finally
+                If Not f.IsDisposed Then f.RadioEnable = False : f.Close()
+                PSKExpressSE.ClsGlobal.mySettings.RadioEnable = False
             End Try
         End Using
     End Sub

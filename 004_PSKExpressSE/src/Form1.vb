@@ -604,9 +604,9 @@ Partial Public Class Form1
         ClsGlobal.mySettings.TXBufferHeight = txBuffer.Height
 
         If RadioEnable Then
-            ' This goes through the property, so myrig.Enable(False) releases the rig. It also
-            ' writes False to the RadioEnable setting.
-            RadioEnable = False
+            ' The rig is released here, not through the property, so that the RadioEnable and
+            ' CenterInPassband settings stay as they are for the next start.
+            myrig.Enable(False)
         End If
 
         If FENVIDEXEnable Then
