@@ -58,6 +58,11 @@ Public Class SerialDeviceTests
                 Assert.Empty(AnswerDialogs(Sub() f.cboMode.SelectedItem = "WINKEY"))
                 Assert.Equal("rtty-L", f.cboMode.SelectedItem)
                 Assert.True(f.WinKeyerToolStripMenuItem.Enabled)
+                ' A keyer port that cannot be opened is reported and leaves the keyer off.
+                ClsGlobal.mySettings.WinKeyCOMPort = "COM98"
+                Assert.Single(AnswerDialogs(Sub() f.cboMode.SelectedItem = "WINKEY"))
+                Assert.False(f.IsWinKey)
+                Assert.True(f.WinKeyerToolStripMenuItem.Enabled)
             End Sub)
     End Sub
 
@@ -82,6 +87,11 @@ Public Class SerialDeviceTests
                 f.FSKInvert = True
                 Assert.True(RunUntil(Function() tfsk.MarkHigh))
                 f.FSKInvert = False
+                ' A port that cannot be opened is reported and leaves TinyFSK off.
+                f.cboMode.SelectedItem = "bpsk"
+                ClsGlobal.mySettings.TFSKCOMPort = "COM97"
+                Assert.Single(AnswerDialogs(Sub() f.cboMode.SelectedItem = "TINYFSK"))
+                Assert.False(f.IsTinyFSK)
             End Sub)
     End Sub
 End Class

@@ -78,7 +78,14 @@ Partial Public Class Form1
                 TinyFSK.DtrEnable = True
                 TinyFSK.RtsEnable = False
                 TinyFSK.Handshake = IO.Ports.Handshake.XOnXOff
-                TinyFSK.Open()
+                Try
+                    TinyFSK.Open()
+                Catch ex As Exception
+                    ' A busy or missing port leaves the mode off, as the keyer's does.
+                    MessageBox.Show(ex.Message)
+                    mIsTinyFSK = False
+                    Exit Property
+                End Try
                 ' The device gets half a second after the port opens before the first command is
                 ' written.
                 Thread.Sleep(500)
@@ -135,6 +142,7 @@ Partial Public Class Form1
                     End If
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    mIsWinKey = False
                 End Try
 
             Else
