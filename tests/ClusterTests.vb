@@ -58,4 +58,40 @@ Public Class ClusterTests
             server.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ASpotSplitOverTwoReceivesIsListedWholeAndTheCommandBoxKeepsTheFocus()
+        ProgramSetup.Start()
+        Dim node As New TcpListener(Net.IPAddress.Loopback, 0)
+        node.Start()
+        Dim saved = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        ClsGlobal.mySettings.ClusterAddress = "127.0.0.1:" & CType(node.LocalEndpoint, Net.IPEndPoint).Port
+        Dim f = PSKExpressSE.My.MyProject.Forms.Form1
+        Try
+            f.Show()
+            f.DXClusterToolStripMenuItem.PerformClick()
+            Dim cluster = Application.OpenForms.OfType(Of DXCluster).Single()
+            Using link = node.AcceptTcpClient()
+                Dim spot = "DX de " & "K2SEC:".PadRight(10) & " " & "14025.0".PadLeft(8) & " " & "JA1XYZ".PadRight(13) & " " &
+                           "split spot".PadRight(24) & Space(6) & "1234Z" & vbCrLf
+                cluster.txbuffer.Focus()
+                ' The timer ticks while only the first part is there.
+                Assert.Empty(AnswerDialogs(Sub()
+                                               link.GetStream().Write(Encoding.ASCII.GetBytes(spot.Substring(0, 30)), 0, 30)
+                                               RunUntil(Function() False, 1)
+                                               link.GetStream().Write(Encoding.ASCII.GetBytes(spot.Substring(30)), 0, spot.Length - 30)
+                                               RunUntil(Function() cluster.ListView1.Items.Count = 1)
+                                           End Sub))
+                Assert.Equal({"JA1XYZ", "14025.0", "split spot"}, {cluster.ListView1.Items(0).Text, cluster.ListView1.Items(0).SubItems(1).Text,
+                                                                   cluster.ListView1.Items(0).SubItems(4).Text})
+                Assert.True(cluster.txbuffer.Focused)
+            End Using
+            cluster.Close()
+        Finally
+            f.Close()
+            SynchronizationContext.SetSynchronizationContext(saved)
+            node.Stop()
+        End Try
+    End Sub
 End Class

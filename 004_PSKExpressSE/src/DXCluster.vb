@@ -104,7 +104,8 @@ Public Class DXCluster
     ShowDXBuffer = ShowDXString.Split(vbCr)
     rxBuffer.SelectionStart = rxBuffer.TextLength
     rxBuffer.ScrollToCaret()
-    rxBuffer.Focus()
+    ' Focus stays in the command box while a command is being typed.
+    If Not txbuffer.Focused Then rxBuffer.Focus()
 
   End Sub
 
@@ -209,8 +210,8 @@ Public Class DXCluster
     Dim listviewitems() As String = {"", "", "", "", "", ""}
     Try
       ' Only the head line is parsed per tick. It is removed below, so a burst of lines drains at
-      ' one line per tick.
-      If ShowDXBuffer.Length > 0 Then
+      ' one line per tick. The last element is left for the next chunk to complete.
+      If ShowDXBuffer.Length > 1 Then
         ' Trim removes every leading and trailing vbCr and vbLf, including the extra vbLf that
         ' each rejoin above adds.
         buf = ShowDXBuffer(0).Trim(vbCr).Trim(vbLf).Trim(vbCr)
