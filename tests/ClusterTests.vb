@@ -73,6 +73,12 @@ Public Class ClusterTests
             f.DXClusterToolStripMenuItem.PerformClick()
             Dim cluster = Application.OpenForms.OfType(Of DXCluster).Single()
             Using link = node.AcceptTcpClient()
+                ' The node's password prompt is answered with the password from the cluster settings.
+                ClsGlobal.mySettings.ClusterPassword = "secret"
+                Dim reply = New StreamReader(link.GetStream(), Encoding.ASCII).ReadLineAsync()
+                link.GetStream().Write(Encoding.ASCII.GetBytes("password:" & vbCrLf), 0, 11)
+                Assert.True(RunUntil(Function() reply.IsCompleted))
+                Assert.Equal("secret", reply.Result)
                 Dim spot = "DX de " & "K2SEC:".PadRight(10) & " " & "14025.0".PadLeft(8) & " " & "JA1XYZ".PadRight(13) & " " &
                            "split spot".PadRight(24) & Space(6) & "1234Z" & vbCrLf
                 cluster.txbuffer.Focus()

@@ -92,7 +92,7 @@ Public Class DXCluster
     End If
 
     If sdata.Contains("password") Then
-      Cluster.SendData(ClsGlobal.mySettings.ClusterUserID & vbCrLf)
+      Cluster.SendData(ClsGlobal.mySettings.ClusterPassword & vbCrLf)
     End If
 
     ShowDXString = String.Join(vbCrLf, ShowDXBuffer)
