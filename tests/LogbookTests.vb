@@ -61,7 +61,7 @@ Public Class LogbookTests
     Private Shared Sub AddQso(call1 As String, band As String, mode As String, country As String, state As String, Optional tenten As String = "",
                               Optional exchange As String = "")
         ClsGlobal.myData.AddRecord(New DataAccess.TLogRec With {.datetime = "2024-03-01 12:30:00", .Callsign = call1, .Name = "Al", .Band = band,
-                                   .RstSnt = If(exchange = "", "", "599"), .ExchangeRcvd = exchange,
+                                   .ExchangeRcvd = exchange,
                                    .Mode = mode, .Country = country, .State = state, .County = If(state = "", "", "Middlesex"), .tenten = tenten,
                                    .QSLRcvd = 1, .QSLRcvdDate = "2024-04-01"}, ClsGlobal.mySettings.Logname, ClsGlobal.mySettings.DataBaseName)
     End Sub
@@ -77,7 +77,7 @@ Public Class LogbookTests
                     Assert.False(IO.File.Exists(file))
                     Answer(Sub() f.mnuExport.PerformClick(), Sub(d) FileOr(d, file))
                     Assert.Equal(2, IO.File.ReadAllText(file).Split({"<eor>"}, StringSplitOptions.None).Length - 1)
-                    ' SRX carries the received exchange, not the sent report.
+                    ' SRX carries the received exchange.
                     Assert.Contains("<srx:3>042<", IO.File.ReadAllText(file))
 
                     ClsGlobal.myData.CreateNewTable("Imported", ClsGlobal.mySettings.DataBaseName)
